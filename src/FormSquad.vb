@@ -36,7 +36,7 @@ Friend Class FormSquad
             OpenExcelSquadFile()
             LoadListBox()
             CloseExcelSquadFile()
-            Me.Text = FileNameOnly(SquadFileName)
+            Me.Text = TrimPathFromFileName(SquadFileName)
             CommandEditSquadFile.Text = "Edit Squad File"
         End If
 
@@ -74,7 +74,7 @@ Friend Class FormSquad
             OpenExcelSquadFile()
             LoadListBox()
             CloseExcelSquadFile()
-            Me.Text = FileNameOnly(SquadFileName)
+            Me.Text = TrimPathFromFileName(SquadFileName)
 
         End If
 
@@ -99,7 +99,7 @@ Friend Class FormSquad
         LoadListBox()
         CloseExcelSquadFile()
         'UPGRADE_WARNING: Couldn't resolve default property of object FileNameOnly(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        Me.Text = FileNameOnly(SquadFileName)
+        Me.Text = TrimPathFromFileName(SquadFileName)
         ' Selecting the first entry makes the timer show "1 of N" straight after loading.
         If ListAthletes.Items.Count > 0 Then ListAthletes.SetSelected(0, True)
 

@@ -294,3 +294,18 @@ Module KMSDeclares
     Public GateTest As Boolean
     Public processing As Boolean
 End Module
+''' <summary>
+''' Directions drawn by the Intelligent Director, in the order RandomDirection draws 1 to 4.
+''' </summary>
+Public Enum DirectionDiscrete
+    dirLeft = 1
+    dirRight = 2
+    dirFore = 3
+    dirBack = 4
+End Enum
+''' <summary>
+''' A switch setting stored as a number, such as PlayTestEndSound: 1 when on.
+''' </summary>
+Public Enum BooleanVariable
+    [True] = 1
+End Enum

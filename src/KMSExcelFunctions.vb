@@ -18,7 +18,7 @@ Module KMSExcelFunctions
         If InStr(SquadFileName, "\") = 0 Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
         Call LoadListBox()
         Call CloseExcelSquadFile()
-        FormSquad.Text = FileNameOnly(SquadFileName)
+        FormSquad.Text = TrimPathFromFileName(SquadFileName)
     End Sub
     '
 

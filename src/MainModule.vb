@@ -675,9 +675,9 @@ Module MainModule
 
         frmTimer.SerialPort.WriteLine(Chr(&HCF))
         ' Waits a fixed 4 seconds for the reply while keeping the UI responsive.
-        Dim n As Single = Timer   ' Set start time. 
+        Dim n As Single = VB.Timer   ' Set start time. 
         ' Loop for 4 seconds. 
-        Do While Timer < n + 4.0!
+        Do While VB.Timer < n + 4.0!
             Application.DoEvents()   ' Yield to other processes. 
         Loop
 

@@ -44,9 +44,9 @@ Friend Class frmMultiGate
 	Private Sub CommandEditGateSetp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandEditGateSetp.Click
 		
 		If InStr(GateSetupFile, "\") = CDbl("0") Then
-			ShellEx(ProgramDataDirectory & "\" & GateSetupFile, EShellShowConstants.SW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
+			ShellEx(ProgramDataDirectory & "\" & GateSetupFile, EShellShowConstants.essSW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
 		Else
-			ShellEx(GateSetupFile, EShellShowConstants.SW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
+			ShellEx(GateSetupFile, EShellShowConstants.essSW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
 		End If
 	End Sub
 	

@@ -1,0 +1,43 @@
+''' <summary>
+''' A pty pair made by socat: the program opens PortName, and the test plays the unit at the far
+''' end through socat's standard input and output.
+''' </summary>
+Public Class DeviceLink
+    Implements IDisposable
+    Private ReadOnly socat As Process
+    Public ReadOnly PortName As String
+
+    Public Sub New()
+        Dim link As String = IO.Path.Combine(IO.Path.GetTempPath(), "kms-port-" & Guid.NewGuid.ToString("N"))
+        Dim start As New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & link & " stdio") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
+        socat = Process.Start(start)
+        Dim until As Date = Now.AddSeconds(5)
+        Do Until IO.File.Exists(link) OrElse Now > until
+            Threading.Thread.Sleep(20)
+        Loop
+        PortName = link
+    End Sub
+
+    Public Sub Write(ByVal text As String)
+        Dim bytes As Byte() = System.Text.Encoding.GetEncoding(28591).GetBytes(text)
+        socat.StandardInput.BaseStream.Write(bytes, 0, bytes.Length)
+        socat.StandardInput.BaseStream.Flush()
+    End Sub
+
+    ''' <summary>
+    ''' The next count bytes the program sent, each as the character of its code.
+    ''' </summary>
+    Public Function Read(ByVal count As Integer) As String
+        Dim bytes(count - 1) As Byte, have As Integer
+        Do While have < count
+            have += socat.StandardOutput.BaseStream.Read(bytes, have, count - have)
+        Loop
+        Return System.Text.Encoding.GetEncoding(28591).GetString(bytes)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not socat.HasExited Then socat.Kill()
+        socat.Dispose()
+    End Sub
+End Class
