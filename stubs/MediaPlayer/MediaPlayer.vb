@@ -1,6 +1,6 @@
 ' Stand-in for the Windows Media Player ActiveX control (AxWMPLib and WMPLib), which cannot be had
 ' here. It renders nothing: it shows the name of the clip it is playing, and play() of a file that
-' is not there raises MediaError as the player does.
+' is not there raises MediaError as the player does. Mouse presses on it reach the window behind.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -116,6 +116,21 @@ Namespace AxWMPLib
             Dim text As String = If(playing, "Playing " & name, name)
             TextRenderer.DrawText(e.Graphics, text, New Font(FontFamily.GenericSansSerif, 24), ClientRectangle, ForeColor,
                                   TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+        End Sub
+
+        ' Like a video surface, the stand-in takes no clicks itself: a press or release on it reaches
+        ' the window it sits in, where the on-screen switch counts it.
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            PassToParent("OnMouseDown", e)
+        End Sub
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            PassToParent("OnMouseUp", e)
+        End Sub
+        Private Sub PassToParent(ByVal handler As String, ByVal e As MouseEventArgs)
+            If Parent Is Nothing Then Return
+            Dim at As Point = Parent.PointToClient(PointToScreen(e.Location))
+            GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
+                Parent, New Object() {New MouseEventArgs(e.Button, e.Clicks, at.X, at.Y, e.Delta)})
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
