@@ -83,6 +83,7 @@
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuViewOptions = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsXPSetup = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSystemReport = New System.Windows.Forms.ToolStripMenuItem()
         Me.BluetoothInterfaceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuWindow = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuWindowCascade = New System.Windows.Forms.ToolStripMenuItem()
@@ -487,7 +488,7 @@
         'mnuTools
         '
         Me.mnuTools.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuViewOptions, Me.mnuToolsXPSetup, Me.BluetoothInterfaceToolStripMenuItem})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuViewOptions, Me.mnuToolsXPSetup, Me.BluetoothInterfaceToolStripMenuItem, Me.mnuSystemReport})
         Me.mnuTools.MergeAction = System.Windows.Forms.MergeAction.Remove
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Size = New System.Drawing.Size(47, 20)
@@ -506,6 +507,12 @@
         Me.mnuToolsXPSetup.Size = New System.Drawing.Size(175, 22)
         Me.mnuToolsXPSetup.Text = "&XP Interface"
         Me.mnuToolsXPSetup.Visible = False
+        '
+        'mnuSystemReport
+        '
+        Me.mnuSystemReport.Name = "mnuSystemReport"
+        Me.mnuSystemReport.Size = New System.Drawing.Size(175, 22)
+        Me.mnuSystemReport.Text = "System &Report"
         '
         'BluetoothInterfaceToolStripMenuItem
         '
@@ -698,6 +705,7 @@
     Public WithEvents mnuTestBalance As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuTests As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuToolsXPSetup As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSystemReport As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuWindowCascade As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuWindowTileHorizontal As System.Windows.Forms.ToolStripMenuItem

@@ -293,7 +293,7 @@ DocSetupError:
     ''' replacing any earlier report, then opens it with the program Windows associates with the
     ''' file. File number 1 must not already be open when this runs.
     ''' </summary>
-    Public Sub mnuSystemReport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Public Sub mnuSystemReport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuSystemReport.Click
         'Generate a report of the settings and key system info for operations or troubleshooting
 
         Dim n As Short
@@ -657,14 +657,16 @@ DocSetupError:
     End Sub
 
     Public Sub mnuEditCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEditCopy.Click
-        My.Computer.Clipboard.Clear()
+        frmDocument.RichTextBox.Copy()
     End Sub
     Public Sub mnuEditCut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEditCut.Click
-        My.Computer.Clipboard.Clear()
+        frmDocument.RichTextBox.Cut()
     End Sub
     Public Sub mnuEditPaste_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEditPaste.Click
+        frmDocument.RichTextBox.Paste()
     End Sub
     Public Sub mnuEditSelectAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEditSelectAll.Click
+        frmDocument.RichTextBox.SelectAll()
     End Sub
 
     Private Sub mnuEditPasteSpecial_Click()
@@ -675,7 +677,13 @@ DocSetupError:
     End Sub
     Public Sub mnuFileOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Click
         Dim file As String
-        file = ""
+        With OpenFileDialog
+            .FileName = ""
+            .Filter = "RTF Files (*.rtf)|*.rtf|All Files (*.*)|*.*"
+            .Title = "Open File"
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
+            file = .FileName
+        End With
         frmDocument.Close()
         On Error GoTo DiaErr1
         ' Setup the document.

@@ -8,34 +8,34 @@ Friend Class frmOptions
     Private Sub chkFalseProcessON_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
-    Private Sub chkForeward_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkForeward_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkForeward.CheckStateChanged
         Call VerifyFSQDirections()
     End Sub
 
-    Private Sub chkBackward_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkBackward_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBackward.CheckStateChanged
         Call VerifyFSQDirections()
     End Sub
 
-    Private Sub chkIDfore_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkIDfore_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkIDfore.CheckStateChanged
         Call VerifyIDDirections()
     End Sub
 
-    Private Sub chkIDback_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkIDback_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkIDback.CheckStateChanged
         Call VerifyIDDirections()
     End Sub
 
-    Private Sub chkIDleft_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkIDleft_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkIDleft.CheckStateChanged
         Call VerifyIDDirections()
     End Sub
-    Private Sub chkIDright_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkIDright_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkIDright.CheckStateChanged
         Call VerifyIDDirections()
     End Sub
 
-    Private Sub chkLeft_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkLeft_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLeft.CheckStateChanged
         Call VerifyFSQDirections()
     End Sub
 
-    Private Sub chkRight_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkRight_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkRight.CheckStateChanged
         Call VerifyFSQDirections()
     End Sub
 
@@ -458,7 +458,7 @@ Friend Class frmOptions
 
     End Sub
 
-    Private Sub optInches_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optInches_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optInches.CheckedChanged
 
         If eventSender.Checked Then
             If optInches.Checked = False Then
@@ -469,7 +469,7 @@ Friend Class frmOptions
     End Sub
 
 
-    Private Sub OptionBlueTooth_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OptionBlueTooth_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptionBlueTooth.CheckedChanged
 
         If eventSender.Checked Then
             BlueToothInput = True
@@ -477,7 +477,7 @@ Friend Class frmOptions
 
     End Sub
 
-    Private Sub OptionXBee_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OptionXBee_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptionXBee.CheckedChanged
 
         If eventSender.Checked Then
             XBeeInput = True
@@ -485,7 +485,7 @@ Friend Class frmOptions
 
     End Sub
 
-    Private Sub optMetres_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optMetres_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optMetres.CheckedChanged
 
         If eventSender.Checked Then
             If optMetres.Checked = True Then

@@ -14,7 +14,7 @@ Friend Class frmSprintTrainer
 	Dim sprintnew As Boolean
     Dim setcount As Short
     Dim BestTime, worsttime, avgTime, sprintperdiff As Single
-    Private Sub CheckSprintFeedback_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CheckSprintFeedback_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CheckSprintFeedback.CheckStateChanged
         ' Under Option Strict Off any non-zero CheckState counts as true, so Indeterminate also
         ' counts as checked.
         If CheckSprintFeedback.CheckState Then

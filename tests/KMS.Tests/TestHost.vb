@@ -85,6 +85,26 @@ Public Module TestHost
         If work.TryTake(action) Then action()
     End Sub
 
+    ''' <summary>
+    ''' Answers dialog when it next shows: enters file and presses its Open button, or with
+    ''' Nothing presses Cancel (through the fields of Mono's own file dialog).
+    ''' </summary>
+    Public Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal file As String)
+        Dim answer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "DialogForm") Then Return
+                                    answer.Stop()
+                                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                                    If file Is Nothing Then
+                                        DirectCast(field("cancelButton"), Button).PerformClick()
+                                    Else
+                                        DirectCast(field("fileNameComboBox"), ComboBox).Text = file
+                                        DirectCast(field("openSaveButton"), Button).PerformClick()
+                                    End If
+                                End Sub
+        answer.Start()
+    End Sub
+
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             If form.GetType.Name = "MessageBoxForm" Then
