@@ -23,7 +23,7 @@ Friend Class FormSquad
 
             ' A bare name such as "squad.xls" gets ProgramDataDirectory prepended, because the
             ' shell open needs a full path.
-            If InStr(SquadFileName, "\") = 0 Then
+            If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then
                 ' there is no directory specified in the file name and the default KMS program data directory is used
                 SquadFileName = ProgramDataDirectory & "\" & SquadFileName
             End If

@@ -15,7 +15,7 @@ Module KMSExcelFunctions
         ' Check if the file is in the KMS directory or the data directory
         '
         Call OpenExcelSquadFile()
-        If InStr(SquadFileName, "\") = 0 Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
+        If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
         Call LoadListBox()
         Call CloseExcelSquadFile()
         FormSquad.Text = TrimPathFromFileName(SquadFileName)
@@ -61,7 +61,7 @@ Module KMSExcelFunctions
         ' Display the excel file and then redisplay the listbox
         '
         If FormSquad.CommandEditSquadFile.Text = "Edit Squad File" Then
-            If InStr(SquadFileName, "\") = 0 Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
+            If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
             Dim StringToDsplay As String = SquadFileName
             System.Diagnostics.Process.Start(StringToDsplay)
             FormSquad.CommandEditSquadFile.Text = "Refresh Squad List"
@@ -195,7 +195,7 @@ Module KMSExcelFunctions
         '
         ' Open the excel file
         '
-        If InStr(SquadFileName, "\") = 0 Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
+        If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
         ' Dir returns "" when no matching file exists.
         If FileSystem.Dir(SquadFileName, FileAttribute.Normal) = "" Then
             Call ReportStatus("Unable to find squad file: " & SquadFileName)

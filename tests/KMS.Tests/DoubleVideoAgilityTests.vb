@@ -36,6 +36,16 @@ Public Class DoubleVideoAgilityTests
                  Assert.Equal("3.750", test.lblAverageTime.Text)
                  Assert.Equal("3.750", test.lblBestTime.Text)
                  Assert.True(test.cmdCopyResults.Enabled)
+
+                 ' Save Trial appends the trial to the results document and the Excel output sheet,
+                 ' which Excel's Quit saves.
+                 test.cmdCopyResults.PerformClick()
+                 Assert.Contains("3.750", Forms.frmDocument.RichTextBox.Text)
+                 CleanUpExcel()
+                 Dim saved As String() = IO.File.ReadAllLines(IO.Path.Combine(DataFolder, "Kinematic Measurement System.txt"))
+                 Assert.Equal({"Name", "Mass", "Avg Total Time", "Best Total Time"}, saved(saved.Length - 2).Split(ControlChars.Tab).Take(4).ToArray)
+                 Assert.Equal({"3.750", "3.750"}, saved(saved.Length - 1).Split(ControlChars.Tab).Skip(2).Take(2).ToArray)
+                 SetupExcelKMS()
                  test.Close()
              End Sub)
     End Sub

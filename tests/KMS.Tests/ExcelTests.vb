@@ -1,0 +1,34 @@
+Imports KMS
+
+Public Class ExcelTests
+    <Fact>
+    Public Sub SelectedSquadFileFillsTheAthleteList()
+        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ExcelTests).Assembly.Location), "TestSquad.xlsx")
+        OnUi(Sub()
+                 Dim squad As FormSquad = Forms.FormSquad
+                 AnswerFileDialog(squad.CommonDialogOpenSquadFileOpen, file)
+                 squad.CommandSelectSquadFile.PerformClick()
+                 Assert.Equal({"7 - Test Runner -  70", "8 - Other Jumper -  0"}, squad.ListAthletes.Items.Cast(Of String).ToArray)
+                 squad.ListAthletes.SelectedIndex = 1
+                 Assert.True(WaitFor(Function() CurrentAthlete = 2, 3))
+                 Assert.Equal(1.6!, Athlete(2).BodyHeight)
+
+                 ' A squad file that is not there gives the program's own message.
+                 SquadFileName = IO.Path.Combine(DataFolder, "NoSuchSquad.xls")
+                 MessageCaptions.Clear()
+                 Assert.False(OpenExcelSquadFile())
+                 Assert.True(WaitFor(Function() MessageCaptions.Contains("Find squad file")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GatesComeFromTheGateSetupWorkbook()
+        OnUi(Sub()
+                 GateSetupFile = "GateSetup.xls"
+                 Forms.frmMultiGate.ReadGateSetupFile()
+                 Assert.Equal(5, numgates)
+                 Assert.Equal("5 m", gates(0).label)
+                 Assert.Equal(40.0!, gates(4).distance)
+             End Sub)
+    End Sub
+End Class
