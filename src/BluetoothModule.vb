@@ -26,7 +26,8 @@ Module BluetoothModule
 
     ''' <summary>
     ''' Takes the waiting text into BTMessage and turns each whole line into a switch time. An
-    ''' unfinished line stays in BTMessage for the next call.
+    ''' unfinished line stays in BTMessage for the next call. Times go to tmON/tmOFF and, as the
+    ''' on-screen switch sets them, to timeON/timeOFF.
     ''' </summary>
     Public Sub BlueToothReadSerial()
         Dim line As String
@@ -44,9 +45,9 @@ Module BluetoothModule
             If InStr(line, ",") > 0 Then
                 currentswitch = (Left(line, 1) = "1")
                 If currentswitch Then
-                    ctON = ctON + 1 : tmON(ctON) = CInt(Val(Mid(line, InStr(line, ",") + 1)))
+                    ctON = ctON + 1 : tmON(ctON) = CInt(Val(Mid(line, InStr(line, ",") + 1))) : timeON(ctON) = tmON(ctON)
                 Else
-                    ctOFF = ctOFF + 1 : tmOFF(ctOFF) = CInt(Val(Mid(line, InStr(line, ",") + 1)))
+                    ctOFF = ctOFF + 1 : tmOFF(ctOFF) = CInt(Val(Mid(line, InStr(line, ",") + 1))) : timeOFF(ctOFF) = tmOFF(ctOFF)
                 End If
                 countON = ctON
                 countOFF = ctOFF

@@ -506,7 +506,6 @@
         Me.mnuToolsXPSetup.Name = "mnuToolsXPSetup"
         Me.mnuToolsXPSetup.Size = New System.Drawing.Size(175, 22)
         Me.mnuToolsXPSetup.Text = "&XP Interface"
-        Me.mnuToolsXPSetup.Visible = False
         '
         'mnuSystemReport
         '

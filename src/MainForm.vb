@@ -163,7 +163,7 @@ DocSetupError:
         If serialinput = True Then
             'get the interface connected and determine its version number
             frmTimer.OpenSerialPort()
-            GetXPSystemInfo()
+            If frmTimer.SerialPort.IsOpen Then GetXPSystemInfo()
             ' An empty version is turned into "NOXP" so later code only has to test that one
             ' value.
             If XPVersion = "NOXP" Or XPVersion = "" Then
@@ -173,6 +173,8 @@ DocSetupError:
                 MsgBox(XPSystemInfo, 0, "XP Interface Detected")
             End If
         End If
+
+        If XPV6PlusInput = True Then frmTimer.OpenXPV6Plus()
 
         If BlueToothInput = True Then
             OpenBluetoothPort()
@@ -825,7 +827,7 @@ DiaErr1:
         If XPV6PlusInput = True Then
             mnuToolsXPSetup.Enabled = True
         Else
-            mnuToolsXPSetup.Enabled = False
+            mnuToolsXPSetup.Enabled = serialinput
 
         End If
 

@@ -685,7 +685,7 @@ Module MainModule
             ' With no bytes waiting, this leaves XPSystemInfo and XPVersion unchanged.
             If frmTimer.SerialPort.BytesToRead = 0 Then Exit Sub
             Application.DoEvents()
-            tmpbuf = tmpbuf & frmTimer.SerialPort.ReadByte()
+            tmpbuf = tmpbuf & Chr(frmTimer.SerialPort.ReadByte())
         Loop Until frmTimer.SerialPort.BytesToRead = 0
 
         If tmpbuf = "" Then

@@ -266,7 +266,7 @@ Module USBModule
 
         End If
 
-        Return ""
+        Return USB_read
 
     End Function
 

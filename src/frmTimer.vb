@@ -107,6 +107,8 @@ Friend Class frmTimer
         SerialPort.StopBits = IO.Ports.StopBits.One
 
         SerialPort.PortName = comport
+        ' Code page 1252 carries bytes 0 to 255 one to one through Chr and Asc.
+        SerialPort.Encoding = System.Text.Encoding.GetEncoding(1252)
         SerialPort.Open()
 
         Exit Sub
@@ -170,7 +172,7 @@ invalidport:
         End If
 
         'Check for new data
-        If serialinput = True Then
+        If serialinput = True AndAlso SerialPort.BytesToRead > 0 Then
             ' ReadLine waits for a newline or until ReadTimeout (2000 ms) runs out.
             inputbuffer = inputbuffer & SerialPort.ReadLine
         End If
@@ -233,8 +235,8 @@ invalidport:
         gotTime = True
 
         'Set Switch Timing Arrays
-        If (nchar And &H1) = 1 Then ctOFF = ctOFF + 1 : tmOFF(ctOFF) = intval
-        If (nchar And &H1) = 0 Then ctON = ctON + 1 : tmON(ctON) = intval
+        If (nchar And &H1) = 1 Then ctOFF = ctOFF + 1 : tmOFF(ctOFF) = intval : KMSDeclares.timeOFF(ctOFF) = intval
+        If (nchar And &H1) = 0 Then ctON = ctON + 1 : tmON(ctON) = intval : KMSDeclares.timeON(ctON) = intval
 
         'Main the count
         countON = ctON

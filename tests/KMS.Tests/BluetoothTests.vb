@@ -15,6 +15,7 @@ Public Class BluetoothTests
                      mat.Write("1,1250" & vbCrLf & "0,14")
                      Assert.True(WaitFor(Function() ReadMat() And ctON = 1 And BTMessage = "0,14"))
                      Assert.Equal(1250, tmON(1))
+                     Assert.Equal(1250, timeON(1))
                      Assert.Equal(0, ctOFF)
                      Assert.True(SwitchStatus())
                      mat.Write("80" & vbCrLf)

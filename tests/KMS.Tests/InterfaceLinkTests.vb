@@ -1,0 +1,85 @@
+Imports KMS
+
+Public Class InterfaceLinkTests
+    ' A record of switch ON at 32,968 ms (0x0080C8): its middle time byte is 128.
+    Private Shared ReadOnly OnAt32968 As String = ChrW(0) & ChrW(&H80) & ChrW(&HC8)
+
+    Private Shared Function ReadInput() As Boolean
+        Forms.frmTimer.TimerCheckInput_Tick(Nothing, EventArgs.Empty)
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub SerialUnitGivesItsSystemInformationAndRecords()
+        Using unit As New DeviceLink()
+            OnUi(Sub()
+                     comport = unit.PortName
+                     serialinput = True
+                     Forms.frmTimer.OpenSerialPort()
+                     Assert.True(serialinput)
+                     ' The reply waits in the port while GetXPSystemInfo sends 0xCF and waits.
+                     unit.Write(ChrW(1) & ChrW(&H41) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+                     GetXPSystemInfo()
+                     Assert.Equal(ChrW(&HCF) & vbLf, unit.Read(2))
+                     Assert.Equal("V4.1", XPVersion)
+                     Assert.Equal("123456", XPSerialNum)
+
+                     Forms.frmTimer.ClearTimingData()
+                     Assert.Equal(ChrW(200), unit.Read(1))
+                     ' Nothing waiting: the tick does not wait for a line.
+                     Dim quiet As Date = Now
+                     ReadInput()
+                     Assert.True(Now < quiet.AddSeconds(1))
+                     unit.Write(ChrW(0) & OnAt32968 & vbLf)
+                     Assert.True(WaitFor(Function() ReadInput() And ctON = 1, 5))
+                     Assert.Equal(32968, tmON(1))
+                     Assert.Equal(32968, timeON(1))
+                     Assert.True(SwitchStatus())
+                     Forms.frmTimer.SerialPort.Close()
+                     serialinput = False
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APortThatCannotOpenTurnsTheSerialLinkOff()
+        OnUi(Sub()
+                 comport = "/dev/kms-no-such-port"
+                 serialinput = True
+                 MessageCaptions.Clear()
+                 Forms.frmTimer.OpenSerialPort()
+                 Assert.False(serialinput)
+                 Assert.False(Forms.frmTimer.SerialPort.IsOpen)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UsbUnitGivesItsSystemInformationAndRecordsThroughTheBridge()
+        Using unit As New DeviceLink()
+            Environment.SetEnvironmentVariable("FTD2XX_DEVICE", unit.PortName)
+            Dim answer As Threading.Tasks.Task = Threading.Tasks.Task.Run(
+                Sub()
+                    If unit.Read(1) = ChrW(&HCF) Then unit.Write(ChrW(1) & ChrW(&H61) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+                End Sub)
+            OnUi(Sub()
+                     XPV6PlusInput = True
+                     Assert.Equal("USB Port is open.", Open_USB_Port())
+                     Assert.Contains("Serial No. 123456", GetXPV6PlusInfo())
+                     Assert.Equal("V6.1", XPVersion)
+
+                     InitialiseCounters()
+                     unit.Write(ChrW(0) & ChrW(0) & OnAt32968)
+                     Assert.True(WaitFor(Function() ReadInput() And ctON = 1, 5))
+                     Assert.Equal(32968, tmON(1))
+                     Close_USB_Port()
+
+                     ' No device behind the bridge: the program's own "not found" answers.
+                     Environment.SetEnvironmentVariable("FTD2XX_DEVICE", "/dev/kms-no-such-port")
+                     Assert.Equal("USB port failed to open.", Open_USB_Port())
+                     Assert.Equal("Interface unit has not been found", GetXPV6PlusInfo())
+                     XPV6PlusInput = False
+                 End Sub)
+            answer.Wait()
+        End Using
+    End Sub
+End Class
