@@ -85,8 +85,8 @@ Friend Class frmMultiGate
 
 		exlApp = CreateObject("Excel.Application")
 		
-		' A name with no backslash that is not a full path is taken as relative to ProgramDataDirectory, and it is stored
-		' back as a full path.
+		' A name with no backslash that is not a full path is taken as relative to
+		' ProgramDataDirectory, and it is stored back as a full path.
 		If InStr(GateSetupFile, "\") = CDbl("0") And Not IO.Path.IsPathRooted(GateSetupFile) Then
 			GateSetupFile = ProgramDataDirectory & "\" & GateSetupFile
 		End If
