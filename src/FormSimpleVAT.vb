@@ -149,6 +149,8 @@ Friend Class FormSimpleVAT
         If DemoSwitch = True Then MsgBox("To simulate the switch changes press and release the left mouse button.  That is, when instructed to 'Start when ready' press and release the left mouse button.  When the arrow appears, press and release the mouse button again.  This will simulate running through the start switch to the target switch", MsgBoxStyle.Information, "Demo Mode")
 
         VATTrials = 0
+        lastVATcount = 0
+        ListViewVAT.Items.Clear()
         video1playing = False
         ' Open video window and start first video
         FormVideo.Show()
@@ -485,7 +487,6 @@ Friend Class FormSimpleVAT
     End Sub
 
     Private Sub SetupTimes()
-        SetupListView()
         If numgates = 1 Then
             lblAverageTime.Visible = True
             lblBestTime.Visible = True

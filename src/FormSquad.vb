@@ -181,7 +181,7 @@ Friend Class FormSquad
                 ListAthletes.SetSelected(i, True)
                 Return i + 1
             Else
-                If ListAthletes.SelectedIndex > 0 Then ListAthletes.SetSelected(ListAthletes.SelectedIndex, False)
+                If ListAthletes.SelectedIndex >= 0 Then ListAthletes.SetSelected(ListAthletes.SelectedIndex, False)
             End If
 
         Next i

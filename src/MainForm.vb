@@ -305,7 +305,7 @@ DocSetupError:
         FileOpen(1, ProgramDataDirectory & "\KMSSystemReport.txt", OpenMode.Output)
 
         PrintLine(1, "Kinematic Measurement System - Operational Report")
-        PrintLine(1, Format(Today, "Long Date") & " " & Format(TimeOfDay, "hh:mm:ss AMPM"))
+        PrintLine(1, Format(Today, "Long Date") & " " & Format(TimeOfDay, "hh:mm:ss tt"))
         PrintLine(1, "INTERFACE HARDWARE AND SETTINGS")
         If serialinput = True Then
             PrintLine(1, vbTab & "XPV4 or XPV6 Interface selected" & vbTab & "yes")
@@ -342,8 +342,8 @@ DocSetupError:
             frmMultiGate.ReadGateSetupFile() 'Make sure this is loaded from disk
         End If
 
-        ' Gates are stored from index 1 to numgates.
-        For i = 1 To numgates
+        ' Gates are stored from index 0 to numgates - 1.
+        For i = 0 To numgates - 1
             PrintLine(1, vbTab & "Gate Number " & vbTab & gates(i).label & vbTab & Str(gates(i).distance))
         Next i
 
@@ -594,6 +594,7 @@ DocSetupError:
         Else
             mnuViewStatusBar.Checked = True
         End If
+        StatusStripKMSMain.Visible = mnuViewStatusBar.Checked
     End Sub
 
     Public Sub mnuSquad_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSquad.Click
@@ -716,7 +717,7 @@ DiaErr1:
             ' The dialog starts with the current document name.
             .FileName = DocumentFileName 'assigns filename to the save file dialog
             .Title = "Save File"
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If Len(.FileName) = 0 Then
                 'No file selected in the browser dialog so exit

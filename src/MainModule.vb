@@ -297,8 +297,8 @@ Module MainModule
     End Function
     Public Function JumpPower(ByRef jumpheight As Single, ByRef contact As Single)
         Dim j As Single
-        ' Only UNITS = 0 converts from inches; every other value is taken as metres already.
-        If UNITS = 0 Then
+        ' Every value but -1 converts from inches, as FlightToHeight gives them.
+        If UNITS <> -1 Then
             j = jumpheight * 2.54 / 100 'metres
         Else
             j = jumpheight
@@ -646,9 +646,10 @@ Module MainModule
     End Function
     ''' <summary>
     ''' Blocks while still pumping messages until gotTime is set elsewhere. If neither serial nor
-    ''' XPV6Plus is selected, gotTime is not reset, so its earlier value decides when this returns.
+    ''' XPV6Plus is selected, it returns timeGetTime, the clock the on-screen switch records in.
     ''' </summary>
     Public Function GetTimeMS() As Integer
+        If Not (serialinput Or XPV6PlusInput) Then Return timeGetTime
         If serialinput Then
             gotTime = False
             frmTimer.SerialPort.Write(Chr(&HC1)) 'ReadMSPulsesSince (ltime)

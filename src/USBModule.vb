@@ -35,7 +35,7 @@ Module USBModule
     Private Declare Function FT_Open Lib "FTD2XX.DLL" (ByVal intDeviceNumber As Short, ByRef lngHandle As Integer) As Integer
     Private Declare Function FT_Close Lib "FTD2XX.DLL" (ByVal lngHandle As Integer) As Integer
     Private Declare Function FT_Read Lib "FTD2XX.DLL" (ByVal lngHandle As Integer, ByVal lpszBuffer As String, ByVal lngBufferSize As Integer, ByRef lngBytesReturned As Integer) As Integer
-    Private Declare Function FT_Write Lib "FTD2XX.DLL" (ByVal lngHandle As Integer, ByVal lpszBuffer As String, ByVal lngBufferSize As Integer, ByRef lngBytesWritten As Integer) As Integer
+    Private Declare Function FT_Write Lib "FTD2XX.DLL" (ByVal lngHandle As Integer, ByVal lpszBuffer As Byte(), ByVal lngBufferSize As Integer, ByRef lngBytesWritten As Integer) As Integer
 
     ' Port configuration
     Private Declare Function FT_SetBaudRate Lib "FTD2XX.DLL" (ByVal lngHandle As Integer, ByVal lngBaudRate As Integer) As Integer
@@ -227,7 +227,7 @@ Module USBModule
         lngBytesWritten = 0
         ' The count is the length after trimming spaces, taken from the start of the string; for
         ' example "A " sends one byte, so a space at either end changes what is sent.
-        ftStatus = FT_Write(lngHandle, strWriteBuffer, Len(Trim(strWriteBuffer)), lngBytesWritten)
+        ftStatus = FT_Write(lngHandle, System.Text.Encoding.GetEncoding(1252).GetBytes(strWriteBuffer), Len(Trim(strWriteBuffer)), lngBytesWritten)
 
         ' On failure the port is closed, so the next Open_USB_Port reopens it; an empty string
         ' means the write succeeded.

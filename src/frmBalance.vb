@@ -249,6 +249,11 @@ Friend Class frmBalance
         'TotalOn
         'TotalOff
         Dim count As Short
+        ' The on-screen switch records clock times (timeGetTime) and a unit times from its zeroing
+        ' at Start, so each time is taken from the test's start; a time not recorded (0) is the start.
+        Dim origin As Integer = If(DemoSwitch, starttime, 0)
+        Dim onAt = Function(n As Short) If(timeON(n) = 0, 0, timeON(n) - origin)
+        Dim offAt = Function(n As Short) If(timeOFF(n) = 0, 0, timeOFF(n) - origin)
 
 
         TotalOn = 0
@@ -261,38 +266,38 @@ Friend Class frmBalance
         ' Switch closed first. The first open gap is measured from timeOFF(0). For example, with
         ' timeOFF(0) = 0, ON at 1000, OFF at 1500 and 3000 ms elapsed, this gives 500 ms on and
         ' 2500 ms off.
-        If timeON(1) < timeOFF(1) Then
+        If onAt(1) < offAt(1) Then
 
             For count = 1 To countOFF
-                TotalOn = TotalOn + (timeOFF(count) - timeON(count))
+                TotalOn = TotalOn + (offAt(count) - onAt(count))
             Next
             For count = 1 To countON
-                TotalOff = TotalOff + (timeON(count) - timeOFF(count - 1))
+                TotalOff = TotalOff + (onAt(count) - offAt(count - 1))
             Next
             ' If there are more ON than OFF events, the switch is still closed, so the open-ended
             ' interval runs to the current elapsed time.
             If countON > countOFF Then
-                TotalOn = TotalOn + (timelapsed - timeON(countON))
+                TotalOn = TotalOn + (timelapsed - onAt(countON))
             End If
             If countON <= countOFF Then
-                TotalOff = TotalOff + (timelapsed - timeOFF(countOFF))
+                TotalOff = TotalOff + (timelapsed - offAt(countOFF))
             End If
         End If
 
         ' Switch opened first, so the pairing shifts by one. If timeON(1) equals timeOFF(1),
         ' neither branch runs and only the no-contact case above adds time.
-        If timeON(1) > timeOFF(1) Then
+        If onAt(1) > offAt(1) Then
             For count = 1 To countOFF
-                TotalOn = TotalOn + (timeOFF(count) - timeON(count - 1))
+                TotalOn = TotalOn + (offAt(count) - onAt(count - 1))
             Next
             For count = 1 To countON
-                TotalOff = TotalOff + (timeON(count) - timeOFF(count))
+                TotalOff = TotalOff + (onAt(count) - offAt(count))
             Next
             If countON >= countOFF Then
-                TotalOn = TotalOn + (timelapsed - timeON(countON))
+                TotalOn = TotalOn + (timelapsed - onAt(countON))
             End If
             If countON < countOFF Then
-                TotalOff = TotalOff + (timelapsed - timeOFF(countOFF))
+                TotalOff = TotalOff + (timelapsed - offAt(countOFF))
             End If
 
         End If

@@ -250,50 +250,51 @@ Friend Class frmBoxTest
         If Val(Label80to90.Text) > peakcount Then peakcount = Val(Label80to90.Text)
 
         ' Times of 90000 ms or more match no branch below, so no segment label changes once
-        ' elapsed time reaches 90 seconds, whatever boxtestduration is.
+        ' elapsed time reaches 90 seconds, whatever boxtestduration is. segmenttotal holds the
+        ' current segment's own label too, so it is added back to leave the reps made in it.
         If timecompleted <= 10000 Then
             currentsegment = 0
-            Label0to10.Text = Str(countON - segmenttotal)
+            Label0to10.Text = Str(countON - segmenttotal + Val(Label0to10.Text))
         End If
 
         If timecompleted < 20000 And timecompleted >= 10000 Then
             currentsegment = 1
-            Label10to20.Text = Str(countON - segmenttotal)
+            Label10to20.Text = Str(countON - segmenttotal + Val(Label10to20.Text))
         End If
 
         If timecompleted < 30000 And timecompleted >= 20000 Then
             currentsegment = 2
-            Label20to30.Text = Str(countON - segmenttotal)
+            Label20to30.Text = Str(countON - segmenttotal + Val(Label20to30.Text))
         End If
 
         If timecompleted < 40000 And timecompleted >= 30000 Then
             currentsegment = 3
-            Label30to40.Text = Str(countON - segmenttotal)
+            Label30to40.Text = Str(countON - segmenttotal + Val(Label30to40.Text))
         End If
 
         If timecompleted < 50000 And timecompleted >= 40000 Then
             currentsegment = 4
-            Label40to50.Text = Str(countON - segmenttotal)
+            Label40to50.Text = Str(countON - segmenttotal + Val(Label40to50.Text))
         End If
 
         If timecompleted < 60000 And timecompleted >= 50000 Then
             currentsegment = 5
-            Label50to60.Text = Str(countON - segmenttotal)
+            Label50to60.Text = Str(countON - segmenttotal + Val(Label50to60.Text))
         End If
 
         If timecompleted < 70000 And timecompleted >= 60000 Then
             currentsegment = 6
-            Label60to70.Text = Str(countON - segmenttotal)
+            Label60to70.Text = Str(countON - segmenttotal + Val(Label60to70.Text))
         End If
 
         If timecompleted < 80000 And timecompleted >= 70000 Then
             currentsegment = 7
-            Label70to80.Text = Str(countON - segmenttotal)
+            Label70to80.Text = Str(countON - segmenttotal + Val(Label70to80.Text))
         End If
 
         If timecompleted < 90000 And timecompleted >= 80000 Then
             currentsegment = 8
-            Label80to90.Text = Str(countON - segmenttotal)
+            Label80to90.Text = Str(countON - segmenttotal + Val(Label80to90.Text))
         End If
 
     End Sub

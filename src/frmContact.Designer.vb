@@ -104,7 +104,7 @@ Partial Class frmContact
         Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label1.Size = New System.Drawing.Size(918, 87)
         Me.Label1.TabIndex = 2
-        Me.Label1.Text = "Contact Time (ms)"
+        Me.Label1.Text = "Contact Time (s)"
         '
         'frmContact
         '

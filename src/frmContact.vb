@@ -20,7 +20,7 @@ Friend Class frmContact
         sTemp = "Contact Time Test" & Chr(13) & Chr(10)
         sTemp = sTemp & "Date: " & VB.Format(Today, "Long Date") & " Time: " & VB.Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
         sTemp = sTemp & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & Chr(13) & Chr(10)
-        sTemp = sTemp & "Contact Time = " & lblContactTime.Text & " ms"
+        sTemp = sTemp & "Contact Time = " & lblContactTime.Text & " s"
         sTemp = sTemp & Chr(13) & Chr(10) & "   " & Chr(13) & Chr(10)
 
         ' copy to the clipboard
@@ -41,11 +41,11 @@ Friend Class frmContact
         colletters = {"A", "B", "C", "D", "E", "F", "G", "H", "I", "J", "K", "L", "M", "N", "O", "P", "Q", "R", "S", "T", "U", "V", "W", "X", "Y", "Z", "AA", "AB", "AC", "AD", "AE", "AF", "AG", "AH", "AI"}
 
 
-        ' testnew is True for the first save after Load, so row 1 gets the title, row 2 the
-        ' headers, and data starts at row 3.
+        ' testnew is True for the first save after Load, so the title and headers go on the two
+        ' rows after those already written, and the data follows them.
         If testnew = True Then
-            excelrow = 1
-            rowstring = Trim(Str(excelrow))
+            excelrowoutput = excelrowoutput + 1
+            rowstring = Trim(Str(excelrowoutput))
 
             With ExcelObjectOutput
                 .Sheets(1).Range("A" & rowstring).value = "Kinematic Measurement System"
@@ -53,8 +53,8 @@ Friend Class frmContact
                 .Sheets(1).Range("A" & rowstring & ":" & "D" & rowstring).Font.Size = 16
             End With
 
-            excelrow = excelrow + 1
-            rowstring = Trim(Str(excelrow))
+            excelrowoutput = excelrowoutput + 1
+            rowstring = Trim(Str(excelrowoutput))
 
             i = 0
 
@@ -73,11 +73,11 @@ Friend Class frmContact
                 i = i + 1
                 .Sheets(1).Range("A" & rowstring & ":" & "Z" & rowstring).Font.Italic = True
             End With
-            excelrow = excelrow + 1
+            excelrowoutput = excelrowoutput + 1
             testnew = False
         End If
 
-        rowstring = Trim(Str(excelrow))
+        rowstring = Trim(Str(excelrowoutput))
         exceladdress = "A" & rowstring
         With ExcelObjectOutput
             .Sheets(1).Range(exceladdress).value = Date.Today
@@ -98,7 +98,7 @@ Friend Class frmContact
         exceladdress = "F" & rowstring
         exceladdress = colletters(i) & rowstring
 
-        excelrow = excelrow + 1
+        excelrowoutput = excelrowoutput + 1
 
 
     End Sub

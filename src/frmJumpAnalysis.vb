@@ -23,7 +23,7 @@ Friend Class frmJumpAnalysis
     Dim jumpnew As Boolean
     ''' <summary>
     ''' Summed and divided in TimerJump_Tick and read by WriteToExcel; it is reset to 0 at the start
-    ''' of each tick's summary.
+    ''' of each tick's summary that has a jump, so the tick that ends the test keeps it.
     ''' </summary>
     Dim avgflight As Single
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
@@ -441,7 +441,7 @@ Friend Class frmJumpAnalysis
             maxflight = 0
             maxratio = 0
             avgcon = 0
-            avgflight = 0
+            If lastcount > 0 Then avgflight = 0
             For i = 1 To lastcount
                 avgflight = avgflight + flight(i)
                 avgcon = avgcon + contact(i)
@@ -452,7 +452,7 @@ Friend Class frmJumpAnalysis
                     totalwork = totalwork + jumpheight(i) * 9.81 * (Athlete(CurrentAthlete).Bodymass)
                     avgMaxPower = avgMaxPower + power(i)
                 Else 'USA convert measurements
-                    totalwork = totalwork + ((jumpheight(i) * 2.54) * 9.81 * (Athlete(CurrentAthlete).Bodymass))
+                    totalwork = totalwork + ((jumpheight(i) * 2.54 / 100) * 9.81 * (Athlete(CurrentAthlete).Bodymass))
                     avgMaxPower = avgMaxPower + power(i)
                 End If
 

@@ -881,7 +881,7 @@ Me.Label7.TextAlign = System.Drawing.ContentAlignment.TopRight
 'frmOptions
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 Me.BackColor = System.Drawing.SystemColors.Control
 Me.ClientSize = New System.Drawing.Size(520, 357)
 Me.Controls.Add(Me.TabControl1)

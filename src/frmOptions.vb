@@ -453,8 +453,8 @@ Friend Class frmOptions
 
         formloading = False
 
-        Me.Width = 456
-        Me.Height = 337
+        Me.Width = 540
+        Me.Height = 400
 
     End Sub
 
@@ -469,7 +469,7 @@ Friend Class frmOptions
     End Sub
 
 
-    Private Sub OptionBlueTooth_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptionBlueTooth.CheckedChanged
+    Private Sub OptionBlueTooth_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         If eventSender.Checked Then
             BlueToothInput = True
@@ -477,7 +477,7 @@ Friend Class frmOptions
 
     End Sub
 
-    Private Sub OptionXBee_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptionXBee.CheckedChanged
+    Private Sub OptionXBee_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         If eventSender.Checked Then
             XBeeInput = True

@@ -87,11 +87,14 @@ Friend Class frmSerialSetup
         ' TimerCheckInput_Tick itself, and FormClosed turns the timer back on.
         frmTimer.TimerCheckInput.Enabled = False
 
+        ' This window's own timer reads the input too, so it waits while the reply is read.
+        tmrCheckTime.Enabled = False
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(207))
+            GetXPSystemInfo()
         Else
-            USB_write(Chr(207))
+            XPSystemInfo = GetXPV6PlusInfo()
         End If
+        tmrCheckTime.Enabled = True
 
         ' Lets pending events run before XPSystemInfo is shown.
         System.Windows.Forms.Application.DoEvents()

@@ -23,10 +23,10 @@ Friend Class frmTimer
         tmpString = "Switch Timings" & ControlChars.CrLf
         tmpString = tmpString & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & ControlChars.CrLf
         tmpString = tmpString & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & ControlChars.CrLf
-        With TimingGrid
-            tmpString = tmpString & ControlChars.CrLf & .Text & vbTab
-            tmpString = tmpString & .Text
-        End With
+        tmpString = tmpString & ControlChars.CrLf
+        For Each row As DataGridViewRow In TimingGrid.Rows
+            If Not row.IsNewRow Then tmpString = tmpString & row.Cells(0).Value & vbTab & row.Cells(1).Value & vbTab & row.Cells(2).Value & ControlChars.CrLf
+        Next
         tmpString = tmpString & ControlChars.CrLf & ControlChars.CrLf
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(tmpString)
@@ -115,8 +115,8 @@ Friend Class frmTimer
 
 invalidport:
         On Error GoTo 0
-        MsgBox("Invalid communications port setting")
         serialinput = False
+        MsgBox("Invalid communications port setting")
         ' Resume Next continues with the statement after the one that failed.
         Resume Next
 
@@ -173,8 +173,13 @@ invalidport:
 
         'Check for new data
         If serialinput = True AndAlso SerialPort.BytesToRead > 0 Then
-            ' ReadLine waits for a newline or until ReadTimeout (2000 ms) runs out.
-            inputbuffer = inputbuffer & SerialPort.ReadLine
+            ' ReadLine waits for a newline or until ReadTimeout (2000 ms) runs out. A line shorter
+            ' than a record ended at a time byte of 10, which is data: read on to the record's end.
+            Dim record As String = SerialPort.ReadLine
+            Do While Len(record) < lengthoftimehex
+                record = record & vbLf & SerialPort.ReadLine
+            Loop
+            inputbuffer = inputbuffer & record
         End If
 
         If XPV6PlusInput = True Then

@@ -2,11 +2,11 @@
    libFTD2XX.DLL.so. FT_Open opens the serial device named by the environment variable
    FTD2XX_DEVICE (the device stand-in's pty); with it unset or the device absent it answers
    FT_DEVICE_NOT_FOUND. Only the calls USBModule makes are here.
-   Mono passes the Declares' ByVal String buffers as UTF-8 and copies FT_Read's buffer back, so
-   bytes travel as the characters Windows' ANSI code page (1252) gives them: FT_Write turns each
-   character back into its byte, FT_Read writes each byte as its character, and FT_GetQueueStatus
-   reports the UTF-8 size of what waits, so the buffer USB_read makes holds it. Mono decodes the
-   copied-back buffer for as many bytes as the string had characters. */
+   FT_Write takes the command's raw bytes. Mono passes FT_Read's ByVal String buffer as UTF-8 and
+   copies it back, so read bytes travel as the characters Windows' ANSI code page (1252) gives
+   them: FT_Read writes each byte as its character, and FT_GetQueueStatus reports the UTF-8 size
+   of what waits, so the buffer USB_read makes holds it. Mono decodes the copied-back buffer for
+   as many bytes as the string had characters. */
 #include <errno.h>
 #include <fcntl.h>
 #include <stdlib.h>
@@ -32,14 +32,6 @@ static const unsigned short cp1252[32] = {
 
 static unsigned int char_of(unsigned char b) { return b >= 0x80 && b < 0xA0 ? cp1252[b - 0x80] : b; }
 
-static unsigned char byte_of(unsigned int c)
-{
-    int i;
-    for (i = 0; i < 32; i++)
-        if (cp1252[i] == c) return (unsigned char)(0x80 + i);
-    return (unsigned char)c;
-}
-
 static int utf8_size(unsigned int c) { return c < 0x80 ? 1 : c < 0x800 ? 2 : 3; }
 
 static int put_utf8(unsigned int c, char *out)
@@ -47,14 +39,6 @@ static int put_utf8(unsigned int c, char *out)
     if (c < 0x80) { out[0] = (char)c; return 1; }
     if (c < 0x800) { out[0] = (char)(0xC0 | c >> 6); out[1] = (char)(0x80 | (c & 0x3F)); return 2; }
     out[0] = (char)(0xE0 | c >> 12); out[1] = (char)(0x80 | ((c >> 6) & 0x3F)); out[2] = (char)(0x80 | (c & 0x3F));
-    return 3;
-}
-
-static int take_utf8(const unsigned char *in, unsigned int *c)
-{
-    if (in[0] < 0x80) { *c = in[0]; return 1; }
-    if ((in[0] & 0xE0) == 0xC0) { *c = (in[0] & 0x1F) << 6 | (in[1] & 0x3F); return 2; }
-    *c = (in[0] & 0x0F) << 12 | (in[1] & 0x3F) << 6 | (in[2] & 0x3F);
     return 3;
 }
 
@@ -113,22 +97,11 @@ int FT_GetQueueStatus(int h, int *rx)
     return FT_GetStatus(h, rx, &tx, &events);
 }
 
-int FT_Write(int h, char *buffer, int count, int *written)
+int FT_Write(int h, const unsigned char *buffer, int count, int *written)
 {
-    const unsigned char *in = (const unsigned char *)buffer;
-    unsigned char bytes[4096];
-    unsigned int c;
-    int i;
-    for (i = 0; i < count && i < (int)sizeof bytes; i++) {
-        in += take_utf8(in, &c);
-        bytes[i] = byte_of(c);
-    }
-    /* Mono copies the buffer back as UTF-8 of the string's length in characters, whatever this
-       returns: leave it plain ASCII there, so that copy never splits a character. */
-    for (count = 0; count < i; count++) buffer[count] = bytes[count] < 0x80 ? (char)bytes[count] : '?';
     if (h != HANDLE || fd < 0) return FT_INVALID_HANDLE;
-    if (write(fd, bytes, i) != i) return FT_IO_ERROR;
-    *written = i;
+    if (write(fd, buffer, count) != count) return FT_IO_ERROR;
+    *written = count;
     return FT_OK;
 }
 

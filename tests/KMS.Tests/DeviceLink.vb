@@ -36,6 +36,22 @@ Public Class DeviceLink
         Return System.Text.Encoding.GetEncoding(28591).GetString(bytes)
     End Function
 
+    ''' <summary>
+    ''' On a thread of its own, answers the program's command byte with reply, and gives the bytes
+    ''' the program sent before that command.
+    ''' </summary>
+    Public Function Answer(ByVal command As Integer, ByVal reply As String) As Threading.Tasks.Task(Of String)
+        Return Threading.Tasks.Task.Run(Function()
+                                            Dim before As String = "", sent As String = Read(1)
+                                            Do Until AscW(sent) = command
+                                                before = before & sent
+                                                sent = Read(1)
+                                            Loop
+                                            Write(reply)
+                                            Return before
+                                        End Function)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not socat.HasExited Then socat.Kill()
         socat.Dispose()

@@ -1,14 +1,6 @@
 Imports KMS
 
 Public Class DoubleVideoAgilityTests
-    ' As FormVideo's mouse handler sets them for a press of the on-screen switch.
-    Private Shared Sub SwitchOn(ByVal ms As Integer)
-        ctON = ctON + 1
-        tmON(ctON) = ms
-        timeON(ctON) = ms
-        countON = ctON
-    End Sub
-
     <Fact>
     Public Sub ATrialPlaysBothClipsAndListsTheSplitTimes()
         OnUi(Sub()

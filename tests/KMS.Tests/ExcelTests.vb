@@ -3,11 +3,9 @@ Imports KMS
 Public Class ExcelTests
     <Fact>
     Public Sub SelectedSquadFileFillsTheAthleteList()
-        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ExcelTests).Assembly.Location), "TestSquad.xlsx")
         OnUi(Sub()
                  Dim squad As FormSquad = Forms.FormSquad
-                 AnswerFileDialog(squad.CommonDialogOpenSquadFileOpen, file)
-                 squad.CommandSelectSquadFile.PerformClick()
+                 LoadTestSquad()
                  Assert.Equal({"7 - Test Runner -  70", "8 - Other Jumper -  0"}, squad.ListAthletes.Items.Cast(Of String).ToArray)
                  squad.ListAthletes.SelectedIndex = 1
                  Assert.True(WaitFor(Function() CurrentAthlete = 2, 3))

@@ -35,6 +35,38 @@ Public Class InterfaceLinkTests
                      Assert.Equal(32968, tmON(1))
                      Assert.Equal(32968, timeON(1))
                      Assert.True(SwitchStatus())
+
+                     ' A time byte of 10 (OFF at 2,755 ms: 01 00 0A C3) is data, not a line's end.
+                     unit.Write(ChrW(1) & ChrW(0) & vbLf & ChrW(&HC3) & vbLf & ChrW(0) & OnAt32968 & vbLf)
+                     Assert.True(WaitFor(Function() ReadInput() And ctON = 2, 5))
+                     Assert.Equal(1, ctOFF)
+                     Assert.Equal(2755, tmOFF(1))
+                     Assert.Equal(32968, tmON(2))
+                     Forms.frmTimer.SerialPort.Close()
+                     serialinput = False
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XPInterfaceWindowReadsTheUnitsReplySoTheNextRecordIsRight()
+        Using unit As New DeviceLink()
+            Dim answer = unit.Answer(&HCF, ChrW(1) & ChrW(&H41) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+            OnUi(Sub()
+                     comport = unit.PortName
+                     serialinput = True
+                     Forms.frmTimer.OpenSerialPort()
+                     InitialiseCounters()
+                     Dim setup As frmSerialSetup = Forms.frmSerialSetup
+                     setup.Show()
+                     Assert.Contains("Serial No. 123456", setup.lblXPSystemInfo.Text)
+                     ' The window's own timer reads the input while it is open.
+                     unit.Write(ChrW(0) & OnAt32968 & vbLf)
+                     Assert.True(WaitFor(Function() ctON = 1, 5))
+                     Assert.Equal(32968, tmON(1))
+                     Assert.Equal(0, ctOFF)
+                     setup.Close()
+                     Forms.frmTimer.TimerCheckInput.Stop()
                      Forms.frmTimer.SerialPort.Close()
                      serialinput = False
                  End Sub)
@@ -47,7 +79,18 @@ Public Class InterfaceLinkTests
                  comport = "/dev/kms-no-such-port"
                  serialinput = True
                  MessageCaptions.Clear()
+                 ' The input timer goes on ticking while the message is up.
+                 Dim tick As Exception = New Exception("no message")
+                 WhileMessageShows(Sub()
+                                       Try
+                                           ReadInput()
+                                           tick = Nothing
+                                       Catch ex As Exception
+                                           tick = ex
+                                       End Try
+                                   End Sub)
                  Forms.frmTimer.OpenSerialPort()
+                 Assert.Null(tick)
                  Assert.False(serialinput)
                  Assert.False(Forms.frmTimer.SerialPort.IsOpen)
              End Sub)
@@ -80,6 +123,34 @@ Public Class InterfaceLinkTests
                      XPV6PlusInput = False
                  End Sub)
             answer.Wait()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XPInterfaceWindowOnUsbSendsWholeBuzzerCommandsAndReadsTheUnitsReply()
+        Using unit As New DeviceLink()
+            Environment.SetEnvironmentVariable("FTD2XX_DEVICE", unit.PortName)
+            Dim answer = unit.Answer(&HCF, ChrW(1) & ChrW(&H61) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+            OnUi(Sub()
+                     XPV6PlusInput = True
+                     Open_USB_Port()
+                     Dim setup As frmSerialSetup = Forms.frmSerialSetup
+                     setup.chkBuzzerONOFF.CheckState = CheckState.Unchecked
+                     setup.chkBuzzerONOFF.CheckState = CheckState.Checked
+                     setup.Show()
+                     Assert.Contains("Serial No. 123456", setup.lblXPSystemInfo.Text)
+                     Assert.Equal(ChrW(&HC2) & ChrW(0) & ChrW(0) & ChrW(&HC2) & ChrW(0) & ChrW(1), answer.Result)
+
+                     InitialiseCounters()
+                     unit.Write(ChrW(0) & ChrW(0) & OnAt32968)
+                     Assert.True(WaitFor(Function() ctON = 1, 5))
+                     Assert.Equal(32968, tmON(1))
+                     Assert.Equal(0, ctOFF)
+                     setup.Close()
+                     Forms.frmTimer.TimerCheckInput.Stop()
+                     Close_USB_Port()
+                     XPV6PlusInput = False
+                 End Sub)
         End Using
     End Sub
 End Class

@@ -43,6 +43,50 @@ Public Module TestHost
         Return done()
     End Function
 
+    ''' <summary>
+    ''' A press (SwitchOn) or release (SwitchOff) at ms, as the on-screen switch records them.
+    ''' </summary>
+    Public Sub SwitchOn(ByVal ms As Integer)
+        ctON = ctON + 1
+        tmON(ctON) = ms
+        timeON(ctON) = ms
+        countON = ctON
+    End Sub
+
+    Public Sub SwitchOff(ByVal ms As Integer)
+        ctOFF = ctOFF + 1
+        tmOFF(ctOFF) = ms
+        timeOFF(ctOFF) = ms
+        countOFF = ctOFF
+    End Sub
+
+    ''' <summary>
+    ''' Runs action the first time the program's message box shows, before it is closed.
+    ''' </summary>
+    Public Sub WhileMessageShows(ByVal action As Action)
+        Dim probe As New System.Windows.Forms.Timer With {.Interval = 10}
+        AddHandler probe.Tick, Sub()
+                                   If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm") Then Return
+                                   probe.Stop()
+                                   action()
+                               End Sub
+        probe.Start()
+    End Sub
+
+    Public Sub LoadTestSquad()
+        AnswerFileDialog(Forms.FormSquad.CommonDialogOpenSquadFileOpen, IO.Path.Combine(IO.Path.GetDirectoryName(GetType(TestHost).Assembly.Location), "TestSquad.xlsx"))
+        Forms.FormSquad.CommandSelectSquadFile.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The test squad's first athlete, Test Runner of 70 kg, chosen in the squad window.
+    ''' </summary>
+    Public Sub ChooseTestRunner()
+        LoadTestSquad()
+        Forms.FormSquad.ListAthletes.SelectedIndex = 0
+        CurrentAthlete = 1
+    End Sub
+
     Friend Function Forms() As KMS.My.MyProject.MyForms
         Return KMS.My.MyProject.Forms
     End Function
@@ -73,8 +117,11 @@ Public Module TestHost
         thread.Start()
         ready.WaitOne()
         started = True
-        ' The program's start-up runs first, as it does when the program starts.
+        ' The program's start-up runs first, as it does when the program starts, and takes its
+        ' title and version from its own assembly (My.Application is the UI thread's).
         OnUi(Sub()
+                 GetType(Microsoft.VisualBasic.ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(
+                     KMS.My.MyProject.Application, New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(GetType(KMS.MainForm).Assembly))
                  Forms.MainForm.Show()
                  WaitFor(Function() Forms.MainForm.Visible, 5)
              End Sub)
