@@ -73,6 +73,8 @@ Public Class RunningAndAgilityTests
         OnUi(Sub()
                  DemoSwitch = True
                  targetnumber = 1
+                 ' As a unit's last reply leaves it: a wait for a reply would take the unit's time.
+                 gotTime = True
                  Dim test As frmFirstStep = Forms.frmFirstStep
                  test.Show()
                  test.cmdStart.PerformClick()

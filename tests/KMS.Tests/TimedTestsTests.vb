@@ -13,12 +13,22 @@ Public Class TimedTestsTests
                  For rep As Integer = 1 To 3
                      SwitchOn(rep * 1500)
                  Next
-                 Assert.True(WaitFor(Function() box.Label10to20.Text <> "", 12))
+                 ' Each count, once reached, holds from tick to tick.
+                 Dim first As New List(Of String), second As New List(Of String)
+                 Assert.True(WaitFor(Function()
+                                         first.Add(box.Label0to10.Text)
+                                         Return box.Label10to20.Text <> ""
+                                     End Function, 12))
                  For rep As Integer = 4 To 9
                      SwitchOn(rep * 1500)
                  Next
-                 Assert.True(WaitFor(Function() box.cmdStart.Enabled, 3))
-                 Assert.Equal({" 3", " 6"}, {box.Label0to10.Text, box.Label10to20.Text})
+                 Assert.True(WaitFor(Function()
+                                         second.Add(box.Label10to20.Text)
+                                         Return box.cmdStart.Enabled
+                                     End Function, 3))
+                 Assert.Equal({" 3"}, first.SkipWhile(Function(count) count <> " 3").Distinct)
+                 Assert.Equal({" 6"}, second.SkipWhile(Function(count) count <> " 6").Distinct)
+                 Assert.Equal(" 3", box.Label0to10.Text)
                  ' Peak power from the 6 reps of the best segment: 6 x 70 kg x 9.81 x 0.4 m / 10 s.
                  Assert.Equal("164.8", box.lblPeakPower.Text)
                  box.Close()
