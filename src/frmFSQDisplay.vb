@@ -92,7 +92,8 @@ Friend Class frmFSQDisplay
 		LabelMessage.Visible = True
 	End Sub
 	
-	Private Sub frmFSQDisplay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+	' The arrow pictures fill the window, so presses on them count as presses on the window.
+	Private Sub frmFSQDisplay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown, PictureBoxLeft.MouseDown, PictureBoxRight.MouseDown, PictureBoxFore.MouseDown, PictureBoxBack.MouseDown
 		Dim Button As Short = eventArgs.Button \ &H100000
 		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 	
@@ -106,7 +107,7 @@ Friend Class frmFSQDisplay
 		End If
 	End Sub
 	
-	Private Sub frmFSQDisplay_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+	Private Sub frmFSQDisplay_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp, PictureBoxLeft.MouseUp, PictureBoxRight.MouseUp, PictureBoxFore.MouseUp, PictureBoxBack.MouseUp
 		Dim Button As Short = eventArgs.Button \ &H100000
 		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 	
