@@ -3,6 +3,9 @@ Imports KMS
 Public Class InterfaceLinkTests
     ' A record of switch ON at 32,968 ms (0x0080C8): its middle time byte is 128.
     Private Shared ReadOnly OnAt32968 As String = ChrW(0) & ChrW(&H80) & ChrW(&HC8)
+    ' The units' replies to 0xCF: version 4.1 (serial) or 6.1 (USB), serial number 123456.
+    Private Shared ReadOnly SerialInfo As String = ChrW(1) & ChrW(&H41) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56)
+    Private Shared ReadOnly UsbInfo As String = ChrW(1) & ChrW(&H61) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56)
 
     Private Shared Function ReadInput() As Boolean
         Forms.frmTimer.TimerCheckInput_Tick(Nothing, EventArgs.Empty)
@@ -18,7 +21,7 @@ Public Class InterfaceLinkTests
                      Forms.frmTimer.OpenSerialPort()
                      Assert.True(serialinput)
                      ' The reply waits in the port while GetXPSystemInfo sends 0xCF and waits.
-                     unit.Write(ChrW(1) & ChrW(&H41) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+                     unit.Write(SerialInfo)
                      GetXPSystemInfo()
                      Assert.Equal(ChrW(&HCF) & vbLf, unit.Read(2))
                      Assert.Equal("V4.1", XPVersion)
@@ -51,7 +54,7 @@ Public Class InterfaceLinkTests
     <Fact>
     Public Sub XPInterfaceWindowReadsTheUnitsReplySoTheNextRecordIsRight()
         Using unit As New DeviceLink()
-            Dim answer = unit.Answer(&HCF, ChrW(1) & ChrW(&H41) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+            Dim answer = unit.Answer(&HCF, SerialInfo)
             OnUi(Sub()
                      comport = unit.PortName
                      serialinput = True
@@ -100,10 +103,7 @@ Public Class InterfaceLinkTests
     Public Sub UsbUnitGivesItsSystemInformationAndRecordsThroughTheBridge()
         Using unit As New DeviceLink()
             Environment.SetEnvironmentVariable("FTD2XX_DEVICE", unit.PortName)
-            Dim answer As Threading.Tasks.Task = Threading.Tasks.Task.Run(
-                Sub()
-                    If unit.Read(1) = ChrW(&HCF) Then unit.Write(ChrW(1) & ChrW(&H61) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
-                End Sub)
+            Dim answer = unit.Answer(&HCF, UsbInfo)
             OnUi(Sub()
                      XPV6PlusInput = True
                      Assert.Equal("USB Port is open.", Open_USB_Port())
@@ -122,7 +122,8 @@ Public Class InterfaceLinkTests
                      Assert.Equal("Interface unit has not been found", GetXPV6PlusInfo())
                      XPV6PlusInput = False
                  End Sub)
-            answer.Wait()
+            ' 0xCF was the first byte the unit got.
+            Assert.Equal("", answer.Result)
         End Using
     End Sub
 
@@ -130,7 +131,7 @@ Public Class InterfaceLinkTests
     Public Sub XPInterfaceWindowOnUsbSendsWholeBuzzerCommandsAndReadsTheUnitsReply()
         Using unit As New DeviceLink()
             Environment.SetEnvironmentVariable("FTD2XX_DEVICE", unit.PortName)
-            Dim answer = unit.Answer(&HCF, ChrW(1) & ChrW(&H61) & ChrW(&H12) & ChrW(&H34) & ChrW(&H56))
+            Dim answer = unit.Answer(&HCF, UsbInfo)
             OnUi(Sub()
                      XPV6PlusInput = True
                      Open_USB_Port()
