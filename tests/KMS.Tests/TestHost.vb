@@ -12,6 +12,7 @@ Public Module TestHost
     Private ReadOnly startLock As New Object
     Public ReadOnly MessageCaptions As New List(Of String)
     Public DataFolder As String
+    Private messageAction As Action
 
     Public Sub OnUi(ByVal action As Action)
         SyncLock startLock
@@ -64,13 +65,7 @@ Public Module TestHost
     ''' Runs action the first time the program's message box shows, before it is closed.
     ''' </summary>
     Public Sub WhileMessageShows(ByVal action As Action)
-        Dim probe As New System.Windows.Forms.Timer With {.Interval = 10}
-        AddHandler probe.Tick, Sub()
-                                   If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm") Then Return
-                                   probe.Stop()
-                                   action()
-                               End Sub
-        probe.Start()
+        messageAction = action
     End Sub
 
     Public Sub LoadTestSquad()
@@ -155,6 +150,9 @@ Public Module TestHost
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             If form.GetType.Name = "MessageBoxForm" Then
+                Dim action As Action = messageAction
+                messageAction = Nothing
+                If action IsNot Nothing Then action()
                 MessageCaptions.Add(form.Text)
                 form.Close()
             End If
