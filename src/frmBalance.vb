@@ -224,6 +224,8 @@ Friend Class frmBalance
                 Call TestEndSound()
             End If
 
+            ' The test ran its full length; the last tick is up to a tick past it.
+            timelapsed = targettime * 1000
             CalcTotalTimes()
             average = countON / (timelapsed / 1000)
             lblContacts.Text = Str(countON)

@@ -77,6 +77,20 @@ Public Class TimedTestsTests
     End Sub
 
     <Fact>
+    Public Sub BalanceWithNoContactIsBalancedForTheWholeTest()
+        OnUi(Sub()
+                 targettime = 1
+                 Dim balance As frmBalance = Forms.frmBalance
+                 balance.Show()
+                 balance.cmdStart.PerformClick()
+                 Assert.True(WaitFor(Function() balance.cmdStart.Enabled, 3))
+                 Assert.Equal({"0.00", "1.00"}, {balance.lblTotalON.Text, balance.lblTotalOFF.Text})
+                 balance.Close()
+                 targettime = 10
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FastFeetCountsTheContactsAfterStartAndTheirFrequency()
         OnUi(Sub()
                  targettime = 1
