@@ -89,7 +89,7 @@ Friend Class FormDoubleVAT
         End If
         ' Each call writes one data row to sheet 1 and then moves the counter on.
         Excel_row = Trim(Str(KMSDeclares.excelrowoutput))
-        KMSDeclares.ExcelObjectOutput.Sheets(1).Range("A" & Excel_row).Value = KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname
+        KMSDeclares.ExcelObjectOutput.Sheets(1).Range("A" & Excel_row).Value = KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname
         KMSDeclares.ExcelObjectOutput.Sheets(1).Range("B" & Excel_row).Value = Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00")
         KMSDeclares.ExcelObjectOutput.Sheets(1).Range("C" & Excel_row).Value = lblAverageTime.Text
         KMSDeclares.ExcelObjectOutput.Sheets(1).Range("D" & Excel_row).Value = lblBestTime.Text
@@ -172,7 +172,7 @@ Friend Class FormDoubleVAT
         TimerVAT.Enabled = False
         testnew = True
 
-        ' mediafolder is joined directly to file names, so it must end with a backslash.
+        ' mediafolder is joined directly to file names, so it must end with a backslash (or slash).
         If mediafolder = "" Then mediafolder = ProgramDataDirectory & "\MultiMedia\Sample\"
         TextBoxVideoFolder.Text = mediafolder
         SetupPlayList()
@@ -300,7 +300,8 @@ Friend Class FormDoubleVAT
             FormVideo.Message(StepOnMessage)
 
             InitialiseCounters()
-            TimerVAT.Enabled = True
+            ' Stop, pressed while the clips loaded, has disabled itself and ended the run.
+            TimerVAT.Enabled = cmdStop.Enabled
 
         End If
 
@@ -397,7 +398,7 @@ Friend Class FormDoubleVAT
 
     Private Sub TextBoxVideoFolder_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxVideoFolder.MouseDoubleClick
         OpenFileDialogVideoFolder.InitialDirectory = mediafolder
-        OpenFileDialogVideoFolder.ShowDialog()
+        If OpenFileDialogVideoFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         mediafolder = TrimFileNameFromPath(OpenFileDialogVideoFolder.FileName)
         TextBoxVideoFolder.Text = mediafolder
         SetupPlayList()

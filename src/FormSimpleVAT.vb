@@ -118,7 +118,7 @@ Friend Class FormSimpleVAT
         ' athlete's row is the one below.
         Excel_row = Trim(Str(KMSDeclares.excelrowoutput))
         Excel_column = "A" & Excel_row
-        KMSDeclares.ExcelObjectOutput.Sheets(1).Range(Excel_column).Value = KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname
+        KMSDeclares.ExcelObjectOutput.Sheets(1).Range(Excel_column).Value = KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname
         Excel_column = "B" & Excel_row
         KMSDeclares.ExcelObjectOutput.Sheets(1).Range(Excel_column).Value = Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00")
         Excel_column = "C" & Excel_row
@@ -206,7 +206,7 @@ Friend Class FormSimpleVAT
         TimerVAT.Enabled = False
         testnew = True
 
-        ' mediafolder is joined directly to file names, so it must end with a backslash.
+        ' mediafolder is joined directly to file names, so it must end with a backslash (or slash).
         If mediafolder = "" Then mediafolder = ProgramDataDirectory & "\MultiMedia\Sample\"
         TextBoxVideoFolder.Text = mediafolder
         SetupPlayList()
@@ -366,7 +366,8 @@ Friend Class FormSimpleVAT
             FormVideo.Message(StepOnMessage)
 
             InitialiseCounters()
-            TimerVAT.Enabled = True
+            ' Stop, pressed while the clip loaded, has disabled itself and ended the run.
+            TimerVAT.Enabled = cmdStop.Enabled
 
         End If
 
@@ -504,7 +505,7 @@ Friend Class FormSimpleVAT
 
     Private Sub TextBoxVideoFolder_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBoxVideoFolder.MouseDoubleClick
         OpenFileDialogVideoFolder.InitialDirectory = mediafolder
-        OpenFileDialogVideoFolder.ShowDialog()
+        If OpenFileDialogVideoFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         mediafolder = TrimFileNameFromPath(OpenFileDialogVideoFolder.FileName)
         TextBoxVideoFolder.Text = mediafolder
         SetupPlayList()

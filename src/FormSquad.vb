@@ -33,9 +33,11 @@ Friend Class FormSquad
             CommandEditSquadFile.Text = "Refresh Squad List"
         Else
             ' need to reset the list of athletes but maintain the currently selected athlete
-            OpenExcelSquadFile()
+            Dim chosen As Integer = ListAthletes.SelectedIndex
+            If Not OpenExcelSquadFile() Then Exit Sub
             LoadListBox()
             CloseExcelSquadFile()
+            If chosen < ListAthletes.Items.Count Then ListAthletes.SelectedIndex = chosen
             Me.Text = TrimPathFromFileName(SquadFileName)
             CommandEditSquadFile.Text = "Edit Squad File"
         End If
@@ -71,7 +73,7 @@ Friend Class FormSquad
         If CommonDialogOpenSquadFileOpen.FileName <> "" Then
 
             SquadFileName = CommonDialogOpenSquadFileOpen.FileName
-            OpenExcelSquadFile()
+            If Not OpenExcelSquadFile() Then Exit Sub
             LoadListBox()
             CloseExcelSquadFile()
             Me.Text = TrimPathFromFileName(SquadFileName)

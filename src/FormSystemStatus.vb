@@ -7,17 +7,17 @@ Friend Class FormSystemStatus
 	
 	Private Sub CommandCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandCopy.Click
 		' Clears the clipboard before placing the whole report text on it, so only the report is
-		' left there.
+		' left there. An empty report leaves the clipboard empty.
 		My.Computer.Clipboard.Clear()
-		My.Computer.Clipboard.SetText(TextStatus.Text)
+		If TextStatus.Text <> "" Then My.Computer.Clipboard.SetText(TextStatus.Text)
 		
 	End Sub
 	
 	Private Sub FormSystemStatus_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		' Puts this window at the bottom-right of the main form, measured from the main form's
-		' outer size.
-		Me.Top = MainForm.Height  - Me.Height
-		Me.Left = MainForm.Width - Me.Width
+		' Puts this window at the bottom-right of the main form's client area (its Parent, as an
+		' MDI child).
+		Me.Top = Me.Parent.ClientSize.Height - Me.Height
+		Me.Left = Me.Parent.ClientSize.Width - Me.Width
 		
 	End Sub
 	

@@ -14,7 +14,7 @@ Module KMSExcelFunctions
         '
         ' Check if the file is in the KMS directory or the data directory
         '
-        Call OpenExcelSquadFile()
+        If Not OpenExcelSquadFile() Then Exit Sub
         If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
         Call LoadListBox()
         Call CloseExcelSquadFile()
@@ -66,7 +66,7 @@ Module KMSExcelFunctions
             System.Diagnostics.Process.Start(StringToDsplay)
             FormSquad.CommandEditSquadFile.Text = "Refresh Squad List"
         Else
-            OpenExcelSquadFile()
+            If Not OpenExcelSquadFile() Then Exit Sub
             LoadListBox()
             CloseExcelSquadFile()
             FormSquad.CommandEditSquadFile.Text = "Edit Squad File"
@@ -213,6 +213,7 @@ Module KMSExcelFunctions
                 Return True
             Catch ex As Exception
                 Call ReportStatus("Error opening squad file: " & SquadFileName)
+                xlSquad.Quit()
                 xlSquad = ""
                 Return False
             End Try

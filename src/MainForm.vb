@@ -124,6 +124,12 @@ Friend Class MainForm
             End If
         End If
 DocSetupError:
+        ' An error loading the remembered document leaves a new, empty document in its place.
+        If Err.Number <> 0 Then
+            MsgBox("Error opening RTF Document File " & DocumentFileName)
+            DocumentFileName = "NewDocument"
+            frmDocument.Text = "NewDocument"
+        End If
         ' Turns error trapping off again so errors in the rest of start-up are not silently
         ' skipped.
         On Error GoTo 0

@@ -37,8 +37,8 @@ Module MainModule
 		Dim seconds As Integer
 		seconds = msecs \ 1000
 		' Example: 125340 ms gives " 2 :  5 : 34". Str puts a leading space on positive numbers,
-		' and minutes are not wrapped into hours.
-		FormatTime = Str(VB.Int(seconds / 60)) & " : " & Str(seconds Mod 60) & " : " & Format$((msecs Mod 1000) / 10, "00")
+		' and minutes are not wrapped into hours. Hundredths are cut, not rounded: 999 ms gives 99.
+		FormatTime = Str(VB.Int(seconds / 60)) & " : " & Str(seconds Mod 60) & " : " & Format$((msecs Mod 1000) \ 10, "00")
 	End Function
     Public Function FormatToSecs(ByRef msecs As Integer) As String
         ' Example: 1234 gives "1.234".
@@ -250,9 +250,10 @@ Module MainModule
         End If
 
         Try
-            ' A status file name with no backslash is treated as a bare name. It is rebuilt under
-            ' ProgramDataDirectory and stored back, so later calls use the full path.
-            If InStr(KMSStatusFileName, "\") = 0 Then
+            ' A status file name with no backslash that is not a full path is treated as a bare
+            ' name. It is rebuilt under ProgramDataDirectory and stored back, so later calls use
+            ' the full path.
+            If InStr(KMSStatusFileName, "\") = 0 And Not IO.Path.IsPathRooted(KMSStatusFileName) Then
                 ' File number 3 is fixed, so no other code may hold number 3 open when this runs.
                 FileOpen(3, ProgramDataDirectory & "\KMSStatus.txt", OpenMode.Append)
                 KMSStatusFileName = ProgramDataDirectory & "\KMSStatus.txt"
@@ -275,8 +276,12 @@ Module MainModule
                 Try
                     fileName = openFileDialog1.FileName()
                     If fileName IsNot Nothing Then
+                        ' Later status lines go to the chosen file too.
+                        KMSStatusFileName = fileName
+                        FileOpen(3, KMSStatusFileName, OpenMode.Append)
                         PrintLine(3, status)
-						ProgramDataDirectory = TrimPathFromFileName(fileName)
+                        FileClose(3)
+						ProgramDataDirectory = IO.Path.GetDirectoryName(fileName)
 					End If
                 Catch Ex As Exception
                     MessageBox.Show("Still cannot KMSStatus file. Error: " & Ex.Message)
@@ -488,7 +493,8 @@ Module MainModule
         processing = False
 	End Sub
     ''' <summary>
-    ''' Removes slot Index from both working arrays by moving every later entry down one. The loops
+    ''' Removes slot Index from both working arrays by moving every later entry down one; with
+    ''' OFFFirst the OFF slot removed is Index + 1, the one paired with ON slot Index. The loops
     ''' read up to count + 1, so the arrays need at least two slots past the counts.
     ''' </summary>
     Public Sub ShiftTimes(ByRef Index As Short, ByRef OFFFirst As Boolean)
@@ -504,7 +510,7 @@ Module MainModule
         If countON >= 1 Then
             countON = countON - 1
         End If
-        For i = Index To countOFF
+        For i = If(OFFFirst, Index + 1, Index) To countOFF
             timeOFF(i) = timeOFF(i + 1)
 
         Next
@@ -677,8 +683,8 @@ Module MainModule
         frmTimer.SerialPort.WriteLine(Chr(&HCF))
         ' Waits a fixed 4 seconds for the reply while keeping the UI responsive.
         Dim n As Single = VB.Timer   ' Set start time. 
-        ' Loop for 4 seconds. 
-        Do While VB.Timer < n + 4.0!
+        ' Loop for 4 seconds, or until Timer wraps to 0 at midnight. 
+        Do While VB.Timer < n + 4.0! And VB.Timer > n - 1.0!
             Application.DoEvents()   ' Yield to other processes. 
         Loop
 
@@ -746,11 +752,11 @@ Module MainModule
                              fullname.Length - fullname.LastIndexOf("\") + 1)
     End Function
     ''' <summary>
-    ''' Returns the folder with its trailing backslash. Example: "C:\a\b.txt" gives "C:\a\". With no
-    ''' backslash, the result is empty.
+    ''' Returns the folder with its trailing backslash (or slash, as the file dialogs give paths
+    ''' under Mono). Example: "C:\a\b.txt" gives "C:\a\". With neither, the result is empty.
     ''' </summary>
     Public Function TrimFileNameFromPath(ByVal fullname As String) As String
-        Return Mid(fullname, 1, fullname.LastIndexOf("\") + 1)
+        Return Mid(fullname, 1, fullname.LastIndexOfAny("\/".ToCharArray) + 1)
     End Function
 
 End Module

@@ -22,8 +22,9 @@ Module XPV6Plus_Support
         'Wait for a second
         Counter = CInt(DateAndTime.Timer)
         ' CInt rounds the start time, so the wait is 0.5 to 1.5 s: Timer 100.4 gives Counter 100
-        ' and a 0.6 s wait, while 100.6 gives Counter 101 and a 1.4 s wait.
-        While (DateAndTime.Timer - Counter < 1)
+        ' and a 0.6 s wait, while 100.6 gives Counter 101 and a 1.4 s wait. The wait also ends
+        ' when Timer wraps to 0 at midnight.
+        While (DateAndTime.Timer - Counter < 1) And DateAndTime.Timer >= Counter - 1
         End While
 
         'Receive,

@@ -82,7 +82,7 @@ Friend Class frmBalance
         rowoutputstring = Trim(Str(excelrowoutput))
 
         ExcelRange = "A" & rowoutputstring
-        ExcelObjectOutput.Sheets(1).Range(ExcelRange).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(ExcelRange).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
 
         ExcelRange = "B" & rowoutputstring
         ExcelObjectOutput.Sheets(1).Range(ExcelRange).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")

@@ -112,8 +112,8 @@ Friend Class frmBoxTest
         RowText = Trim(Str(excelrowoutput))
 
         CellRange = "A" & RowText
-        ' Unlike the clipboard text, the ID and names are joined here with no separator.
-        ExcelObjectOutput.Sheets(1).Range(CellRange).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ' As in the clipboard text, the ID and names are joined with spaces.
+        ExcelObjectOutput.Sheets(1).Range(CellRange).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         CellRange = "B" & RowText
         ExcelObjectOutput.Sheets(1).Range(CellRange).Value = VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         CellRange = "C" & RowText
@@ -252,7 +252,7 @@ Friend Class frmBoxTest
         ' Times of 90000 ms or more match no branch below, so no segment label changes once
         ' elapsed time reaches 90 seconds, whatever boxtestduration is. segmenttotal holds the
         ' current segment's own label too, so it is added back to leave the reps made in it.
-        If timecompleted <= 10000 Then
+        If timecompleted < 10000 Then
             currentsegment = 0
             Label0to10.Text = Str(countON - segmenttotal + Val(Label0to10.Text))
         End If

@@ -41,8 +41,8 @@ Friend Class frmDirector
 		
 		' Ratios are computed only when both sides have at least one trial, which avoids dividing
 		' by zero. For example, left average 2.0 s and right average 1.6 s give 1.25. The averages
-		' and ratios stay in fields, and WriteToExcel reads them. A side with no trials leaves the
-		' earlier values in place.
+		' and ratios stay in fields, and WriteToExcel reads them. Start clears them, so a side with
+		' no trials gives 0.
 		If leftcount >= 1 And rightcount >= 1 Then
 			leftavg = leftsum / leftcount
 			rightavg = rightsum / rightcount
@@ -105,7 +105,7 @@ Friend Class frmDirector
 		rowcount = Trim(Str(excelrowoutput))
 		
         cell = "A" & rowcount
-        ExcelObjectOutput.Sheets(1).Range(cell).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(cell).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         cell = "B" & rowcount
         ExcelObjectOutput.Sheets(1).Range(cell).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         cell = "C" & rowcount
@@ -147,9 +147,11 @@ Friend Class frmDirector
             MsgBox("To simulate the switch changes press and release the left mouse button.  That is, when instructed to 'Start when ready' press and release the left mouse button.  When the arrow appears, press and release the mouse button again.  This will simulate running through the start switch to the target switch", MsgBoxStyle.Information, "Demo Mode")
         End If
 
-        ' The per-direction tallies are cleared here but not in Reset. The balancing in
-        ' RandomDirection therefore starts fresh with each Start.
+        ' The per-direction tallies, averages and ratios are cleared here but not in Reset. The
+        ' balancing in RandomDirection therefore starts fresh with each Start, and the list holds
+        ' this run's trials only.
         IDTrials = 0
+        ListViewDirector.Items.Clear()
         leftcount = 0
         rightcount = 0
         backcount = 0
@@ -158,6 +160,8 @@ Friend Class frmDirector
         rightsum = 0
         backsum = 0
         foresum = 0
+        leftavg = 0 : rightavg = 0 : leftrightratio = 0
+        foreavg = 0 : backavg = 0 : forebackratio = 0
 
         frmFSQDisplay.Show()
         TimerID.Interval = 50
@@ -294,7 +298,7 @@ Friend Class frmDirector
             sum = sum + testtime
             If testtime <= btime Then btime = testtime
         Next i
-        ' The total is divided by IDTrials, not by the number of listed rows.
+        ' Start clears the list, so IDTrials is the number of listed rows.
         If IDTrials > 0 Then
             sum = sum / (IDTrials)
         End If

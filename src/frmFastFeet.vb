@@ -68,7 +68,7 @@ Friend Class frmFastFeet
         rownumber = Trim(Str(excelrowoutput))
 
         excelcell = "A" & rownumber
-        ExcelObjectOutput.Sheets(1).Range(excelcell).Value = Athlete(CurrentAthlete).PlayerID + Athlete(CurrentAthlete).Firstname + Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(excelcell).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
 
         excelcell = "B" & rownumber
         ExcelObjectOutput.Sheets(1).Range(excelcell).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")

@@ -50,6 +50,7 @@ Partial Friend Class frmFirstStep
             outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(0).Text & Chr(9)
             outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(1).Text & Chr(9)
             outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(2).Text & Chr(9)
+            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(3).Text & Chr(9)
             outstring = outstring & Chr(13) & Chr(10)
         Next x
         'Write summary information
@@ -58,8 +59,9 @@ Partial Friend Class frmFirstStep
         outstring = outstring & Chr(9) & "best first step time          " & Chr(9) & lblBestFirstStep.Text & Chr(13) & Chr(10)
         outstring = outstring & Chr(9) & "average 2nd step time   " & Chr(9) & lblAverage2ndTime.Text & Chr(13) & Chr(10)
         outstring = outstring & Chr(9) & "best 2nd time                  " & Chr(9) & lblBest2ndTime.Text & Chr(13) & Chr(10)
-        ' Ratios need at least one trial on each side to avoid dividing by zero. Example: left
-        ' average 0.45 and right average 0.50 give 0.90.
+        ' Ratios need at least one trial on each side to avoid dividing by zero; Start clears
+        ' them, so a side with no trials gives 0. Example: left average 0.45 and right average
+        ' 0.50 give 0.90.
         If leftcount >= 1 And rightcount >= 1 Then
             leftavg1 = leftsum1 / leftcount
             leftavg2 = leftsum2 / leftcount
@@ -132,7 +134,7 @@ Partial Friend Class frmFirstStep
         End If
         rowname = Trim(Str(excelrowoutput))
         cellname = "A" & rowname
-        ExcelObjectOutput.Sheets(1).Range(cellname).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(cellname).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         cellname = "B" & rowname
         ExcelObjectOutput.Sheets(1).Range(cellname).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         cellname = "C" & rowname
@@ -198,6 +200,11 @@ Partial Friend Class frmFirstStep
         rightsum2 = 0
         backsum2 = 0
         foresum2 = 0
+        leftavg1 = 0 : rightavg1 = 0 : leftrightratio1 = 0 : foreavg1 = 0 : backavg1 = 0 : forebackratio1 = 0
+        leftavg2 = 0 : rightavg2 = 0 : leftrightratio2 = 0 : foreavg2 = 0 : backavg2 = 0 : forebackratio2 = 0
+        ' The list holds this session's trials only, and h counts them from 0 again.
+        ListViewFirstStep.Items.Clear()
+        h = 0
         InitialiseCounters()
         frmFSQDisplay.Show()
         TimerFSQ.Enabled = True
@@ -270,8 +277,8 @@ Partial Friend Class frmFirstStep
                 backsum2 = backsum2 + afterstr
         End Select
         newitem = New System.Windows.Forms.ListViewItem(StrArray)
-        ' h holds the last trial number added, and a row is added only when FSQTrials has grown
-        ' past it. The direction counts and sums above are updated either way.
+        ' h holds the last trial number added (Start sets it to 0), and a row is added only when
+        ' FSQTrials has grown past it. The direction counts and sums above are updated either way.
         If FSQTrials > h Then ListViewFirstStep.Items.Add(newitem)
         h = FSQTrials
     End Sub
@@ -319,7 +326,7 @@ Partial Friend Class frmFirstStep
             avg2 = avg2 + Val(ListViewFirstStep.Items.Item(x).SubItems(2).Text)
             If Val(ListViewFirstStep.Items.Item(x).SubItems(2).Text) <= bst2 Then bst2 = Val(ListViewFirstStep.Items.Item(x).SubItems(2).Text)
         Next x
-        ' Averages divide by FSQTrials, not by the row count. With no trials they stay 0.
+        ' Averages divide by FSQTrials, which Start makes the row count. With no trials they stay 0.
         If FSQTrials > 0 Then avg1 = avg1 / FSQTrials 'Decipher average
         If FSQTrials > 0 Then avg2 = avg2 / FSQTrials 'Decipher average
         lblAverageFirstStep.Text = Format((avg1), "#0.000") 'Write averages to controls

@@ -41,7 +41,7 @@ Partial Friend Class frmFirstTime
 		End If
 		' Checking a radio button unchecks its siblings, so where several flags are True, the last
 		' one applied here decides the selection.
-		If serialinput = True Then
+		If serialinput = True And baudrate <> 9600 Then
 			OptionXPV6.Checked = True
 		End If
 		If XPV6PlusInput = True Then
@@ -137,9 +137,9 @@ Partial Friend Class frmFirstTime
     Public Sub GetInstalledCOMPorts()
         Dim i As Int16
         For Each sp As String In My.Computer.Ports.SerialPortNames
-            ' Each list entry is the port name minus its final character, and the saved port is
-            ' matched against these trimmed names on load.
-            sp = sp.Substring(0, Len(sp) - 1)
+            ' A name that ends in a stray character after its number, as some drivers report it,
+            ' loses that character; the saved port is matched against these names on load.
+            If Not IsNumeric(Microsoft.VisualBasic.Right(sp, 1)) Then sp = sp.Substring(0, Len(sp) - 1)
             ListInterfaceCommPort.Items.Add(sp)
             i = i + 1
             ' Str puts a leading space before positive numbers.

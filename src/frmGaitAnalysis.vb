@@ -78,8 +78,8 @@ Friend Class frmGaitAnalysis
         rownumber = Trim(Str$(excelrowoutput))
 
         rangereference = "A" + rownumber
-        ' The three name parts are joined with no separator.
-        ExcelObjectOutput.Sheets(1).Range(rangereference).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ' The three name parts are joined with spaces.
+        ExcelObjectOutput.Sheets(1).Range(rangereference).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         rangereference = "B" + rownumber
         ExcelObjectOutput.Sheets(1).Range(rangereference).Value = Format$(Athlete(CurrentAthlete).Bodymass, "0.00")
         rangereference = "C" + rownumber
@@ -161,6 +161,9 @@ Friend Class frmGaitAnalysis
     ''' </summary>
     Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
         Dim n As Short
+        ' Set while the strike list is summed: a tick due during its DoEvents waits for the next.
+        Static summing As Boolean
+        If summing Then Exit Sub
         ProcessFalseSignals(False)
         ' The timer keeps polling until the first foot strike arrives.
         If countON < 1 Then Exit Sub 'will be zero until first footstrike test
@@ -183,6 +186,7 @@ Friend Class frmGaitAnalysis
             lctime = 0
             rctime = 0
             If countON > 0 And countOFF > 0 Then n = 1
+            summing = True
             For n = 1 To countON
                 If n Mod 2 = 0 Then
                     lctime = lctime + (timeOFF(n) - timeON(n))
@@ -202,6 +206,7 @@ Friend Class frmGaitAnalysis
                 ' Lets the form repaint while a long strike list is summed.
                 System.Windows.Forms.Application.DoEvents()
             Next
+            summing = False
             ' All four averages are updated together only once each count is non-zero. Until then
             ' they keep the zeros set by Start.
             If (lccount <> 0 And lfcount <> 0 And rfcount <> 0 And rccount <> 0) Then

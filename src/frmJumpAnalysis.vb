@@ -95,7 +95,7 @@ Friend Class frmJumpAnalysis
         End If
         thisrow = Trim(Str(excelrowoutput))
         thiscolumn = "A" & thisrow
-        ExcelObjectOutput.Sheets(1).Range(thiscolumn).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(thiscolumn).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         thiscolumn = "B" & thisrow
         ExcelObjectOutput.Sheets(1).Range(thiscolumn).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         thiscolumn = "C" & thisrow
@@ -508,7 +508,7 @@ Friend Class frmJumpAnalysis
                 ' test gets feedback again.
                 If lastcount > lastlcount Then
                     lastlcount = lastcount
-                    If OptionNoFeedback.Checked Then Exit Sub
+                    If OptionNoFeedback.Checked Then GoTo TestEnd
                     If OptionFlight.Checked = True Then
                         ' Val reads the leading number of the target text and gives 0 when there
                         ' is none, so an empty target makes every positive flight a success.
@@ -562,6 +562,7 @@ Friend Class frmJumpAnalysis
             End If
         End If 'countON<999
 
+TestEnd:
         If endtest Then
             TimerJump.Enabled = False
             TestEndSound()

@@ -110,6 +110,7 @@ Friend Class frmMultiGate
 			numgates = x - 1
 		Catch myException As Exception
 					MsgBox("Cannot load Gate file. Click 'Load Gate Setup' to locate manually" & vbCrLf & vbCrLf & myException.Message)
+					exlApp.Quit()
 					exlApp = Nothing
 					Exit Sub
 		End Try 
@@ -373,7 +374,7 @@ Friend Class frmMultiGate
         Acell = "A" & RowToWrite
 
 
-        ExcelObjectOutput.Sheets(1).Range(Acell).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range(Acell).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
 
         For i = 0 To ListViewMultiGate.Items.Count - 1
             Acell = colTemp(i + 1) & RowToWrite

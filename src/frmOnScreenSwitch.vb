@@ -39,6 +39,8 @@ Friend Class frmOnScreenSwitch
 		Dim KeyCode As Short = eventArgs.KeyCode
 		Dim Shift As Short = eventArgs.KeyData \ &H10000
 
+		' A held key repeats its key-down; only the first one is a press.
+		If ScreenSwitchStatus Then Exit Sub
 		ScreenSwitchStatus = True
 		
 		ctON = ctON + 1
@@ -63,9 +65,9 @@ Friend Class frmOnScreenSwitch
 		
 		Me.Width = 117
 		Me.Height = 107
-		' As an MDI child, this pins the panel to the main form's right edge at the top. For
-		' example, a main form 800 wide gives Left = 800 - 117 = 683.
-		Me.Left = MainForm.Width - Me.Width
+		' As an MDI child, this pins the panel to the right edge of the main form's client area
+		' (its Parent) at the top. For example, a client area 800 wide gives Left = 800 - 117 = 683.
+		Me.Left = Me.Parent.ClientSize.Width - Me.Width
 		Me.Top = 0
 	End Sub
 End Class

@@ -78,6 +78,11 @@ Friend Class frmOptions
             Exit Sub
         End If
 
+        If VerifyIDDirections() = False Then
+            TabPageDirector.Show()
+            Exit Sub
+        End If
+
         If formloading = True Then
             Exit Sub
         End If
@@ -116,12 +121,11 @@ Friend Class frmOptions
         UNITS = optMetres.Checked
 
         'Get box height
-        If Val(txtBoxHeight.Text) <= 2 Then
-            ' Only the upper bound is tested, so exactly 2.0, zero and negative entries are all
-            ' accepted.
+        If Val(txtBoxHeight.Text) <= 2 And Val(txtBoxHeight.Text) > 0 Then
+            ' Exactly 2.0 is accepted; zero and negative entries are not.
             boxheight = Val(txtBoxHeight.Text)
         Else
-            MsgBox("Box height must be less than 2.0 metres", 0, "Invalid Box Height")
+            MsgBox("Box height must be more than 0 and less than 2.0 metres", 0, "Invalid Box Height")
             Exit Sub
         End If
 
@@ -247,7 +251,6 @@ Friend Class frmOptions
         End If
 
         ' All four input radio buttons sit on TabPageGeneral, so at most one of these blocks runs.
-        ' When XBee is chosen none of them runs, and the three flags keep their earlier values.
         If optSerial.Checked = True Then
             serialinput = True
             XPV6PlusInput = False
@@ -264,6 +267,13 @@ Friend Class frmOptions
             BlueToothInput = True
             serialinput = False
             XPV6PlusInput = False
+        End If
+
+        If OptionXBee.Checked = True Then
+            XBeeInput = True
+            serialinput = False
+            XPV6PlusInput = False
+            BlueToothInput = False
         End If
 
         ' This runs after the input flags are updated, so the menus reflect the new source even if
@@ -289,8 +299,8 @@ Friend Class frmOptions
         ' nothing is saved.
         ReportStatus("COMM port selected: " & comport)
 
-        'Get baud rate
-        baudrate = CInt(Me.ListBoxBaudRate.Items(Me.ListBoxBaudRate.SelectedIndex))
+        'Get baud rate; with none selected the stored rate stays
+        If Me.ListBoxBaudRate.SelectedIndex >= 0 Then baudrate = CInt(Me.ListBoxBaudRate.Items(Me.ListBoxBaudRate.SelectedIndex))
         ' Str puts a leading space before positive numbers: 9600 prints as " 9600".
         ReportStatus("Baud rate selected: " & Str(baudrate))
 
@@ -461,7 +471,7 @@ Friend Class frmOptions
     Private Sub optInches_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optInches.CheckedChanged
 
         If eventSender.Checked Then
-            If optInches.Checked = False Then
+            If optInches.Checked = True Then
                 UNITS = 0
             End If
         End If
@@ -501,9 +511,9 @@ Friend Class frmOptions
         Dim portstr As String : portstr = ""
 
         For Each portstr In My.Computer.Ports.SerialPortNames
-            ' This drops the last character of each name, so a five-character name keeps its first
-            ' four. A zero-length name would make Substring throw.
-            portstr = portstr.Substring(0, Len(portstr) - 1)
+            ' A name that ends in a stray character after its number, as some drivers report it,
+            ' loses that character; "COM3" stays "COM3".
+            If Not IsNumeric(Microsoft.VisualBasic.Right(portstr, 1)) Then portstr = portstr.Substring(0, Len(portstr) - 1)
             ListBoxCommPort.Items.Add(portstr)
             comcount = comcount + 1
             ReportStatus(Str(comcount) & " - " & portstr & " found")

@@ -104,7 +104,7 @@ Friend Class frmPlannedUnplanned
 			testnew = False
 		End If
         excelrow = Trim(Str(excelrowoutput))
-        ExcelObjectOutput.Sheets(1).Range("A" & excelrow).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ExcelObjectOutput.Sheets(1).Range("A" & excelrow).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         ExcelObjectOutput.Sheets(1).Range("B" & excelrow).Value = VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         ExcelObjectOutput.Sheets(1).Range("C" & excelrow).Value = Me.lblAverageTime.Text
         ExcelObjectOutput.Sheets(1).Range("D" & excelrow).Value = Me.lblBestTime.Text
@@ -146,6 +146,10 @@ Friend Class frmPlannedUnplanned
 		rightsum = 0
 		backsum = 0
 		foresum = 0
+		leftavg = 0 : rightavg = 0 : leftrightratio = 0
+		foreavg = 0 : backavg = 0 : forebackratio = 0
+		' The list holds this run's trials only.
+		ListViewCOD.Items.Clear()
 		'show large fullscreuen display form
 		frmFSQDisplay.Show()
 		' A 50 ms interval replaces the designer's 10 ms while a test runs.
@@ -200,6 +204,20 @@ Friend Class frmPlannedUnplanned
 		newString(1) = NewTime
 		newString(2) = directions(CODTrials)
 		newString(3) = Str(plan(CODTrials))
+		' The direction tallies in seconds, for the averages and ratios of Save Trial.
+		Select Case directions(CODTrials)
+			Case "left"
+				leftcount = leftcount + 1
+				leftsum = leftsum + tempNow / 1000
+			Case "right"
+				rightcount = rightcount + 1
+				rightsum = rightsum + tempNow / 1000
+			Case "fore"
+				forecount = forecount + 1
+				foresum = foresum + tempNow / 1000
+		End Select
+		' The latest time, for the display's "Previous Time".
+		IDtime = NewTime
 		newLVI = New ListViewItem(newString)
 		ListViewCOD.Items.Add(newLVI)
 	End Sub
@@ -368,7 +386,8 @@ Friend Class frmPlannedUnplanned
             MyDist = Val(TextDistance.Text) / ((timeON(2) - timeON(1)) / 1000)
             ' The delay is the time needed to cover the delay distance at that speed, in ms: 2.0 m
             ' at 5 m/s gives 400 ms before the arrow appears.
-            UnplannedDelay = (Val(TextDelayDistance.Text) / MyDist) * 1000
+            ' With no distance there is no speed to go by, and the arrow shows at once.
+            UnplannedDelay = If(MyDist > 0, (Val(TextDelayDistance.Text) / MyDist) * 1000, 0)
 		End If
 		If Not DelayOver And timeGetTime - starttime >= UnplannedDelay Then
 			DelayOver = True

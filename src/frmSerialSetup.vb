@@ -62,9 +62,13 @@ Friend Class frmSerialSetup
 
     ''' <summary>
     ''' The tooltip range is 1 to 255 in 0.1 s steps; the default "3" sends byte 3 for 0.3 s. Val
-    ''' gives 0 for non-numeric text.
+    ''' gives 0 for non-numeric text, which is refused with any value outside the range.
     ''' </summary>
     Private Sub cmdSetBuzzerDuration_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetBuzzerDuration.Click
+        If Val(txtBuzzerDuration.Text) < 1 Or Val(txtBuzzerDuration.Text) > 255 Then
+            MsgBox("Buzzer duration must be between 1 and 255 (tenths of a second)", 0, "Invalid Buzzer Duration")
+            Exit Sub
+        End If
         If serialinput Then
             frmTimer.SerialPort.Write(Chr(195) & Chr(Val(txtBuzzerDuration.Text)))
         Else

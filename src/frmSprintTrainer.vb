@@ -115,8 +115,12 @@ Friend Class frmSprintTrainer
     Private Sub CommandSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandSave.Click
         Dim outstring, tempstring As String
         Dim i As Short
+        ' With no rep recorded there is nothing to save.
+        If sprintcount = 0 Then Exit Sub
         ' Starts above any real time so the first rep becomes the best.
         BestTime = 100000000
+        ' Sets are numbered from 1 in each save.
+        setcount = 0
         worsttime = 0
         avgTime = 0
         outstring = ""
@@ -190,8 +194,8 @@ Friend Class frmSprintTrainer
 
         temp = Trim(Str(excelrowoutput))
         excelcel = "A" & temp
-        ' ID and name parts are joined with no separator.
-        ExcelObjectOutput.Sheets(1).Range(excelcel).Value = Athlete(CurrentAthlete).PlayerID & Athlete(CurrentAthlete).Firstname & Athlete(CurrentAthlete).Surname
+        ' ID and name parts are joined with spaces.
+        ExcelObjectOutput.Sheets(1).Range(excelcel).Value = Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname
         excelcel = "B" & temp
         ExcelObjectOutput.Sheets(1).Range(excelcel).Value = Format(Athlete(CurrentAthlete).Bodymass, "0.00")
         excelcel = "C" & temp

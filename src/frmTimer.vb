@@ -117,8 +117,8 @@ invalidport:
         On Error GoTo 0
         serialinput = False
         MsgBox("Invalid communications port setting")
-        ' Resume Next continues with the statement after the one that failed.
-        Resume Next
+        ' The port is left closed; the rest of the settings and the open are not tried.
+        Exit Sub
 
     End Sub
     Public Sub OpenXPV6Plus()

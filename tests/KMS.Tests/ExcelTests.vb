@@ -11,6 +11,13 @@ Public Class ExcelTests
                  Assert.True(WaitFor(Function() CurrentAthlete = 2, 3))
                  Assert.Equal(1.6!, Athlete(2).BodyHeight)
 
+                 ' A chosen file that is not a workbook leaves the list as it was.
+                 Dim notABook As String = IO.Path.Combine(DataFolder, "NotASquad.xls")
+                 IO.File.WriteAllText(notABook, "not a workbook")
+                 AnswerFileDialog(squad.CommonDialogOpenSquadFileOpen, notABook)
+                 squad.CommandSelectSquadFile.PerformClick()
+                 Assert.Equal(2, squad.ListAthletes.Items.Count)
+
                  ' A squad file that is not there gives the program's own message.
                  SquadFileName = IO.Path.Combine(DataFolder, "NoSuchSquad.xls")
                  MessageCaptions.Clear()

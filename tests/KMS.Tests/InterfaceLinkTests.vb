@@ -68,6 +68,11 @@ Public Class InterfaceLinkTests
                      Assert.True(WaitFor(Function() ctON = 1, 5))
                      Assert.Equal(32968, tmON(1))
                      Assert.Equal(0, ctOFF)
+                     ' A buzzer duration outside 1 to 255 is refused.
+                     setup.txtBuzzerDuration.Text = "300"
+                     MessageCaptions.Clear()
+                     setup.cmdSetBuzzerDuration.PerformClick()
+                     Assert.True(WaitFor(Function() MessageCaptions.Contains("Invalid Buzzer Duration"), 3))
                      setup.Close()
                      Forms.frmTimer.TimerCheckInput.Stop()
                      Forms.frmTimer.SerialPort.Close()
@@ -96,6 +101,12 @@ Public Class InterfaceLinkTests
                  Assert.Null(tick)
                  Assert.False(serialinput)
                  Assert.False(Forms.frmTimer.SerialPort.IsOpen)
+                 ' No port name at all: the same message, and the port is not tried.
+                 comport = ""
+                 serialinput = True
+                 Forms.frmTimer.OpenSerialPort()
+                 Assert.False(serialinput)
+                 comport = "COM1"
              End Sub)
     End Sub
 

@@ -30,6 +30,12 @@ Public Class JumpingTests
                      jumping.Close()
                  Next
                  UNITS = METRIC
+                 ' With feedback off the jump ends the test as well.
+                 Dim quiet As frmJumpAnalysis = Open(1)
+                 quiet.OptionNoFeedback.Checked = True
+                 SwitchOn(1000) : SwitchOff(1300) : SwitchOn(1800)
+                 Assert.True(WaitFor(Function() Not currentlytiming, 3))
+                 quiet.Close()
              End Sub)
     End Sub
 

@@ -23,8 +23,23 @@ Public Class OptionsTests
                      Assert.False(BlueToothInput)
                      Assert.Equal(unit.PortName, comport)
 
+                     ' XBee chosen, with a stored rate the list lacks: serial is no longer the
+                     ' input, and the rate stays. The ports are listed by their whole names.
+                     baudrate = 230400
+                     Forms.MainForm.mnuViewOptions.PerformClick()
+                     options = Forms.frmOptions
+                     Assert.Equal(IO.Ports.SerialPort.GetPortNames(), options.ListBoxCommPort.Items.Cast(Of String))
+                     options.OptionXBee.Checked = True
+                     options.cmdOK.PerformClick()
+                     Assert.False(options.Visible)
+                     Assert.False(serialinput)
+                     Assert.Equal(230400, baudrate)
+                     Assert.Equal("false", ReadWriteConfig.GetFromINI("Interface", "serialinput", "", ConfigFile))
+
                      Forms.frmTimer.SerialPort.Close()
                      serialinput = False
+                     XBeeInput = False
+                     baudrate = 115200
                      targettime = 10
                      comport = "COM1"
                      SaveConfig()

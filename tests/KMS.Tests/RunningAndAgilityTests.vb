@@ -40,6 +40,9 @@ Public Class RunningAndAgilityTests
                  For Each figure As String In {"Best time = 2.100", "Worst time = 2.800", "Average time = 2.467"}
                      Assert.Contains(figure, saved)
                  Next
+                 ' Saved again, its sets are numbered from 1 again.
+                 sprint.CommandSave.PerformClick()
+                 Assert.DoesNotContain("Set  2", Forms.frmDocument.RichTextBox.Text)
                  sprint.Close()
              End Sub)
     End Sub
@@ -63,6 +66,28 @@ Public Class RunningAndAgilityTests
                  Assert.Equal(3, test.ListViewVAT.Columns.Count)
                  Assert.Equal({"0.798"}, test.ListViewVAT.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
                  Assert.Equal({"0.798", "0.798"}, {test.lblAverageTime.Text, test.lblBestTime.Text})
+
+                 ' Stop pressed while the clip loads ends the run: the timer stays off.
+                 test.cmdReset.PerformClick()
+                 Dim stopper As New System.Windows.Forms.Timer With {.Interval = 500}
+                 AddHandler stopper.Tick, Sub()
+                                              stopper.Stop()
+                                              test.cmdStop.PerformClick()
+                                          End Sub
+                 stopper.Start()
+                 test.cmdStart.PerformClick()
+                 Assert.True(WaitFor(Function() test.cmdReset.Enabled))
+                 Assert.False(test.TimerVAT.Enabled)
+
+                 ' The video folder: Cancel keeps it, a chosen clip gives its folder.
+                 Dim doubleClick = Sub() GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(test.TextBoxVideoFolder, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+                 Dim sample As String = IO.Path.Combine(DataFolder, "MultiMedia", "Sample")
+                 AnswerFileDialog(test.OpenFileDialogVideoFolder, Nothing)
+                 doubleClick()
+                 Assert.Equal(DataFolder & "\MultiMedia\Sample\", mediafolder)
+                 AnswerFileDialog(test.OpenFileDialogVideoFolder, IO.Path.Combine(sample, "clip3.wmv"))
+                 doubleClick()
+                 Assert.Equal(sample & "/", mediafolder)
                  test.Close()
                  targetnumber = 6
              End Sub)
@@ -72,27 +97,44 @@ Public Class RunningAndAgilityTests
     Public Sub FirstStepOnTheDisplayWindowTimesTheStepFromTheArrow()
         OnUi(Sub()
                  DemoSwitch = True
-                 targetnumber = 1
                  ' As a unit's last reply leaves it: a wait for a reply would take the unit's time.
                  gotTime = True
                  Dim test As frmFirstStep = Forms.frmFirstStep
                  test.Show()
-                 test.cmdStart.PerformClick()
-                 Dim display As frmFSQDisplay = Forms.frmFSQDisplay
                  Dim mouse = Sub(target As Control, down As Boolean) GetType(Control).GetMethod(If(down, "OnMouseDown", "OnMouseUp"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-                 ' Onto the start mat: the display window's mouse held down.
-                 Dim pressed As Integer = timeGetTime()
-                 mouse(display, True)
-                 Assert.True(WaitFor(Function() timerunning, 6))
-                 ' Off the mat at the arrow, which fills the window, then onto the target mat and off.
-                 Dim arrow As Control = {display.PictureBoxLeft, display.PictureBoxRight}.Single(Function(picture) picture.Visible)
-                 mouse(arrow, False)
-                 Dim stepped As Integer = timeOFF(1)
-                 mouse(arrow, True)
-                 mouse(arrow, False)
+                 Dim pressed, stepped As Integer
+                 Dim trial = Sub()
+                                 Dim display As frmFSQDisplay = Forms.frmFSQDisplay
+                                 ' Onto the start mat: the display window's mouse held down.
+                                 pressed = timeGetTime()
+                                 mouse(display, True)
+                                 Assert.True(WaitFor(Function() timerunning, 6))
+                                 ' Off the mat at the arrow, which fills the window, then onto the target mat and off.
+                                 Dim arrow As Control = {display.PictureBoxLeft, display.PictureBoxRight}.Single(Function(picture) picture.Visible)
+                                 mouse(arrow, False)
+                                 stepped = timeOFF(1)
+                                 mouse(arrow, True)
+                                 mouse(arrow, False)
+                                 Assert.True(WaitFor(Function() Not timerunning, 4))
+                             End Sub
+                 ' A session of a step to each side gives the left:right ratio in the Excel row.
+                 targetnumber = 2
+                 test.cmdStart.PerformClick()
+                 trial() : trial()
                  Assert.True(WaitFor(Function() test.cmdStart.Enabled, 4))
+                 test.cmdCopyResults.PerformClick()
+                 Assert.NotEqual("0.000", ExcelObjectOutput.Sheets(1).Range("G" & (excelrowoutput - 1)).Value)
+
+                 ' Started again: one step, listed alone, and no ratio left from the session before.
+                 targetnumber = 1
+                 test.cmdStart.PerformClick()
+                 trial()
+                 Assert.True(WaitFor(Function() test.cmdStart.Enabled, 4))
+                 Assert.Equal(1, DirectCast(test.Controls.Find("ListViewFirstStep", True)(0), ListView).Items.Count)
                  Assert.InRange(starttime, pressed, stepped)
                  Assert.Equal(FormatToSecs(stepped - starttime), test.lblBestFirstStep.Text)
+                 test.cmdCopyResults.PerformClick()
+                 Assert.Equal("0.000", ExcelObjectOutput.Sheets(1).Range("G" & (excelrowoutput - 1)).Value)
                  test.Close()
                  DemoSwitch = False
                  targetnumber = 6
@@ -117,6 +159,17 @@ Public Class RunningAndAgilityTests
                  Dim ratio As String = If(rows(0).SubItems(2).Text = "Left", "1.25", "0.80")
                  director.cmdCopyResults.PerformClick()
                  Assert.Contains("left:right ratio   " & vbTab & ratio, Forms.frmDocument.RichTextBox.Text)
+
+                 ' Started again without Reset: one trial, listed alone, and no ratio left in the
+                 ' Excel row from the run before.
+                 targetnumber = 1
+                 director.cmdStart.PerformClick()
+                 SwitchOn(1000) : SwitchOff(1200) : SwitchOn(2100) : SwitchOff(2300)
+                 Assert.True(WaitFor(Function() director.cmdStart.Enabled, 4))
+                 Assert.Equal({"1.100"}, director.ListViewDirector.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
+                 Assert.Equal("1.100", director.lblAverageTime.Text)
+                 director.cmdCopyResults.PerformClick()
+                 Assert.Equal("0.000", ExcelObjectOutput.Sheets(1).Range("G" & (excelrowoutput - 1)).Value)
                  director.Close()
                  targetnumber = 6
              End Sub)
@@ -129,16 +182,34 @@ Public Class RunningAndAgilityTests
                  Dim cod As frmPlannedUnplanned = Forms.frmPlannedUnplanned
                  cod.Show()
                  cod.cmdStart.PerformClick()
-                 For Each finish As Integer In {2500, 2200}
-                     ' Start mat, target after the trial time, and back to the start mat.
-                     SwitchOn(1000) : SwitchOff(1100) : SwitchOn(finish) : SwitchOff(finish + 100) : SwitchOn(4000) : SwitchOff(4100)
-                     Assert.True(WaitFor(Function() countON = 0, 10))
-                 Next
+                 ' Start mat, target after the trial time, and back to the start mat.
+                 Dim trial = Sub(finish As Integer)
+                                 SwitchOn(1000) : SwitchOff(1100) : SwitchOn(finish) : SwitchOff(finish + 100) : SwitchOn(4000) : SwitchOff(4100)
+                                 Assert.True(WaitFor(Function() countON = 0, 10))
+                             End Sub
+                 trial(2500)
+                 ' The display shows the time of the trial just ended.
+                 Assert.StartsWith("Previous Time: 1.500", Forms.frmFSQDisplay.LabelMessage.Text)
+                 trial(2200)
                  Assert.True(WaitFor(Function() cod.cmdStart.Enabled, 3))
                  Dim rows = cod.ListViewCOD.Items.Cast(Of ListViewItem).ToArray
                  Assert.Equal({"1.500", "1.200"}, rows.Select(Function(row) row.SubItems(1).Text))
                  Assert.Equal({"False", "True"}, rows.Select(Function(row) row.SubItems(3).Text.Trim).OrderBy(Function(planned) planned))
                  Assert.Equal({"1.350", "1.200"}, {cod.lblAverageTime.Text, cod.lblBestTime.Text})
+                 ' One trial each way: left time over right time.
+                 Dim ratio As String = If(rows(0).SubItems(2).Text = "left", "1.25", "0.80")
+                 cod.cmdCopyResults.PerformClick()
+                 Assert.Contains("left:right ratio   " & vbTab & ratio, Forms.frmDocument.RichTextBox.Text)
+
+                 ' Started again without Reset and with no distance: one trial, listed alone,
+                 ' its arrow at once.
+                 targetnumber = 1
+                 cod.TextDistance.Text = ""
+                 cod.cmdStart.PerformClick()
+                 trial(2300)
+                 Assert.True(WaitFor(Function() cod.cmdStart.Enabled, 3))
+                 Assert.Equal({"1.300"}, cod.ListViewCOD.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(1).Text))
+                 Assert.Equal("1.300", cod.lblAverageTime.Text)
                  cod.Close()
                  targetnumber = 6
              End Sub)

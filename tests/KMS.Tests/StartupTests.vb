@@ -14,6 +14,20 @@ Public Class StartupTests
 
                  ReportStatus("status line from the test")
                  Assert.EndsWith("status line from the test", IO.File.ReadAllText(IO.Path.Combine(DataFolder, "KMSStatus.txt")).TrimEnd())
+
+                 ' A status file that cannot be opened: the file chosen in the dialog takes this
+                 ' line and the later ones, and its folder becomes the data folder.
+                 Dim chosen As String = IO.Path.Combine(IO.Path.GetTempPath(), "kms-status-" & Guid.NewGuid.ToString("N") & ".txt")
+                 IO.File.WriteAllText(chosen, "")
+                 Dim folder As String = ProgramDataDirectory
+                 KMSStatusFileName = IO.Path.Combine(DataFolder, "no-such-folder", "KMSStatus.txt")
+                 AnswerFileDialog(Nothing, chosen)
+                 ReportStatus("line to the chosen file")
+                 ReportStatus("next line")
+                 Assert.Equal({"line to the chosen file", "next line"}, IO.File.ReadAllLines(chosen))
+                 Assert.Equal(IO.Path.GetDirectoryName(chosen), ProgramDataDirectory)
+                 ProgramDataDirectory = folder
+                 KMSStatusFileName = "KMSStatus.txt"
              End Sub)
     End Sub
 

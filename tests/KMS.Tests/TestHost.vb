@@ -128,14 +128,17 @@ Public Module TestHost
     End Sub
 
     ''' <summary>
-    ''' Answers dialog when it next shows: enters file and presses its Open button, or with
-    ''' Nothing presses Cancel (through the fields of Mono's own file dialog).
+    ''' Answers dialog when it next shows (with Nothing, the file dialog that shows next): enters
+    ''' file and presses its Open button, or with Nothing presses Cancel (through the fields of
+    ''' Mono's own file dialog).
     ''' </summary>
     Public Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal file As String)
         Dim answer As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler answer.Tick, Sub()
-                                    If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "DialogForm") Then Return
+                                    Dim shown As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "DialogForm")
+                                    If shown Is Nothing Then Return
                                     answer.Stop()
+                                    If dialog Is Nothing Then dialog = shown.GetType.GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(shown)
                                     Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
                                     If file Is Nothing Then
                                         DirectCast(field("cancelButton"), Button).PerformClick()

@@ -25,6 +25,10 @@ Public Class ViewMenuTests
                  Assert.True(WaitFor(Function() status.lblSwitch1Status.Text = "OPEN", 3))
                  Assert.Equal({1S, 1S}, {countON, countOFF})
                  Assert.True(timeOFF(1) >= timeON(1) And timeON(1) > 0)
+                 ' A held key repeats its key-down: still one press and one release.
+                 Dim key = Sub(down As Boolean) GetType(Control).GetMethod(If(down, "OnKeyDown", "OnKeyUp"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(switch.cmdSwitch, {New KeyEventArgs(Keys.Space)})
+                 key(True) : key(True) : key(False)
+                 Assert.Equal({2S, 2S}, {countON, countOFF})
                  Forms.MainForm.mnuViewSwitchStatus.PerformClick()
                  Forms.MainForm.mnuViewScreenSwitch.PerformClick()
                  Assert.False(DemoSwitch)
@@ -67,7 +71,13 @@ Public Class ViewMenuTests
                      Assert.Equal({1S, 1S}, {countON, countOFF})
                      Assert.Equal(kept(mode), {timeON(1), timeOFF(1)})
                  Next
+                 ' Led by an OFF: ON 1 pairs with OFF 2, which keeps the average of OFFs 2 and 3.
+                 InitialiseCounters()
+                 SwitchOff(1000) : SwitchOn(2000) : SwitchOff(2600) : SwitchOn(2700) : SwitchOff(2800)
                  FalseSignalMode = 1
+                 processor.cmdUpdate.PerformClick()
+                 Assert.Equal({1S, 2S}, {countON, countOFF})
+                 Assert.Equal({2350, 1000, 2700}, {timeON(1), timeOFF(1), timeOFF(2)})
                  Forms.MainForm.mnuViewProcessor.PerformClick()
              End Sub)
     End Sub
@@ -78,6 +88,12 @@ Public Class ViewMenuTests
                  ReportStatus("status line to copy")
                  Forms.FormSystemStatus.CommandCopy.PerformClick()
                  Assert.EndsWith("status line to copy" & vbCrLf, Clipboard.GetText())
+                 ' An empty report leaves the clipboard empty.
+                 Dim report As String = Forms.FormSystemStatus.TextStatus.Text
+                 Forms.FormSystemStatus.TextStatus.Text = ""
+                 Forms.FormSystemStatus.CommandCopy.PerformClick()
+                 Assert.Equal("", Clipboard.GetText())
+                 Forms.FormSystemStatus.TextStatus.Text = report
              End Sub)
     End Sub
 End Class
