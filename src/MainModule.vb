@@ -560,15 +560,15 @@ Module MainModule
         'Clear XP counters
 
         If serialinput And baudrate = 115200 Then
-            frmTimer.SerialPort.Write(Chr(200))
+            frmTimer.SerialPort.Write(Chr(XPZeroStart))
         End If
 
         If serialinput And baudrate = 9600 Then
-            frmTimer.SerialPort.Write(Chr(200))
+            frmTimer.SerialPort.Write(Chr(XPZeroStart))
         End If
 
         If XPV6PlusInput Then
-            USB_write(Chr(200))
+            USB_write(Chr(XPZeroStart))
         End If
 
     End Sub
@@ -658,13 +658,13 @@ Module MainModule
         If Not (serialinput Or XPV6PlusInput) Then Return timeGetTime
         If serialinput Then
             gotTime = False
-            frmTimer.SerialPort.Write(Chr(&HC1)) 'ReadMSPulsesSince (ltime)
+            frmTimer.SerialPort.Write(Chr(XPRequestTime)) 'ReadMSPulsesSince (ltime)
 
         End If
 
         If XPV6PlusInput Then
             gotTime = False
-            USB_write(Chr(&HC1))
+            USB_write(Chr(XPRequestTime))
         End If
 
         Do
@@ -680,7 +680,7 @@ Module MainModule
         Dim tmpbuf As String
         tmpbuf = ""
 
-        frmTimer.SerialPort.WriteLine(Chr(&HCF))
+        frmTimer.SerialPort.WriteLine(Chr(XPRequestSystemInfo))
         ' Waits a fixed 4 seconds for the reply while keeping the UI responsive.
         Dim n As Single = VB.Timer   ' Set start time. 
         ' Loop for 4 seconds, or until Timer wraps to 0 at midnight. 

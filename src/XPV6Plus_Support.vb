@@ -16,7 +16,7 @@ Module XPV6Plus_Support
 
 
         'Get Versions Number, Serial Number and Ready status.
-        Dim Inst_byte As String = Chr(&HCF)
+        Dim Inst_byte As String = Chr(XPRequestSystemInfo)
         'Send Instruction.
         FT2XXStatus = USBModule.USB_write(Inst_byte)
         'Wait for a second
@@ -73,7 +73,7 @@ Module XPV6Plus_Support
 
 
         'Sound Buzzer.
-        Dim Inst_byte As String = Chr(&HC6)
+        Dim Inst_byte As String = Chr(XPBuzzer)
         'Send Instruction.
         FT2XXStatus = USBModule.USB_write(Inst_byte)
         'Receive,
@@ -91,7 +91,7 @@ Module XPV6Plus_Support
 
 
         'Reset System.
-        Dim Inst_byte As String = Chr(&HC9)
+        Dim Inst_byte As String = Chr(XPinitialise)
 
         'Send Instruction.
         FT2XXStatus = USBModule.USB_write(Inst_byte)
@@ -102,7 +102,7 @@ Module XPV6Plus_Support
     End Function
     Function XPV6PlusDAOut(ByRef brakeperc As Single) As String
         'Send Byte Value to USB Port
-        Dim Inst_byte As String = Chr(&HCB) & Chr(CInt(brakeperc * 255 / 100))
+        Dim Inst_byte As String = Chr(XPdaout) & Chr(CInt(brakeperc * 255 / 100))
         FT2XXStatus = USBModule.USB_write(Inst_byte)
         FT2XXStatus = USBModule.USB_read()
         XPV6PlusDAOut = FT2XXStatus

@@ -15,15 +15,15 @@ Friend Class frmSerialSetup
 
         If chkBuzzerONOFF.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             If serialinput Then
-                frmTimer.SerialPort.Write(Chr(194) & vbNullChar & vbNullChar)
+                frmTimer.SerialPort.Write(Chr(XPBuzzerDisable) & vbNullChar & vbNullChar)
             Else
-                USB_write(Chr(194) & vbNullChar & vbNullChar)
+                USB_write(Chr(XPBuzzerDisable) & vbNullChar & vbNullChar)
             End If
         Else
             If serialinput Then
-                frmTimer.SerialPort.Write(Chr(194) & vbNullChar & Chr(1))
+                frmTimer.SerialPort.Write(Chr(XPBuzzerEnable) & vbNullChar & Chr(1))
             Else
-                USB_write(Chr(194) & vbNullChar & Chr(1))
+                USB_write(Chr(XPBuzzerEnable) & vbNullChar & Chr(1))
             End If
 
         End If
@@ -33,9 +33,9 @@ Friend Class frmSerialSetup
 
 
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(197))
+            frmTimer.SerialPort.Write(Chr(XPBuzzerOFF))
         Else
-            USB_write(Chr(197))
+            USB_write(Chr(XPBuzzerOFF))
         End If
 
     End Sub
@@ -43,9 +43,9 @@ Friend Class frmSerialSetup
     Private Sub cmdBuzzerON_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBuzzerON.Click
 
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(196))
+            frmTimer.SerialPort.Write(Chr(XPBuzzerON))
         Else
-            USB_write(Chr(196))
+            USB_write(Chr(XPBuzzerON))
         End If
 
     End Sub
@@ -53,9 +53,9 @@ Friend Class frmSerialSetup
     Private Sub cmdBuzzerPulse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBuzzerPulse.Click
 
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(198))
+            frmTimer.SerialPort.Write(Chr(XPBuzzerPulse))
         Else
-            USB_write(Chr(198))
+            USB_write(Chr(XPBuzzerPulse))
         End If
 
     End Sub
@@ -70,9 +70,9 @@ Friend Class frmSerialSetup
             Exit Sub
         End If
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(195) & Chr(Val(txtBuzzerDuration.Text)))
+            frmTimer.SerialPort.Write(Chr(XPBuzzerDuration) & Chr(Val(txtBuzzerDuration.Text)))
         Else
-            USB_write(Chr(195) & Chr(Val(txtBuzzerDuration.Text)))
+            USB_write(Chr(XPBuzzerDuration) & Chr(Val(txtBuzzerDuration.Text)))
         End If
 
     End Sub
@@ -116,9 +116,9 @@ Friend Class frmSerialSetup
         gotTime = False
 
         If serialinput Then
-            frmTimer.SerialPort.Write(Chr(193))
+            frmTimer.SerialPort.Write(Chr(XPRequestTime))
         Else
-            USB_write(Chr(193))
+            USB_write(Chr(XPRequestTime))
         End If
 
         ' This is called directly because the timer that normally drives it was disabled in Load.
