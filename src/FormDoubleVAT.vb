@@ -143,7 +143,7 @@ Friend Class FormDoubleVAT
 
         TimeStoppedButtons()
 
-        If PlayTestEndSound = 1 Then
+        If PlayTestEndSound = BooleanVariable.True Then
             TestEndSound()
         End If
 

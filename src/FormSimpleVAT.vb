@@ -177,7 +177,7 @@ Friend Class FormSimpleVAT
         ' TimeRunningButtons disabled it.
         TimeStoppedButtons()
 
-        If PlayTestEndSound = 1 Then
+        If PlayTestEndSound = BooleanVariable.True Then
             TestEndSound()
         End If
 

@@ -295,7 +295,8 @@ Module KMSDeclares
     Public processing As Boolean
 End Module
 ''' <summary>
-''' Directions drawn by the Intelligent Director, in the order RandomDirection draws 1 to 4.
+''' Directions drawn by RandomDirection in the First Step, Intelligent Director and Planned and
+''' Unplanned tests, in the order it draws 1 to 4.
 ''' </summary>
 Public Enum DirectionDiscrete
     dirLeft = 1

@@ -385,35 +385,35 @@ DocSetupError:
 
         PrintLine(1, vbTab & "False Signal Delay                    " & vbTab & Str(FalseSignalDelay))
         ' Only modes 1 to 5 have a text. Any other value writes no mode line.
-        If FalseSignalMode = 1 Then
+        If FalseSignalMode = AVGONOFF Then
             PrintLine(1, vbTab & "False Signal Mode                  " & vbTab & "Average of ON and OFF")
         End If
-        If FalseSignalMode = 2 Then
+        If FalseSignalMode = SECONDON Then
             PrintLine(1, vbTab & "False Signal Mode                  " & vbTab & "Second ON")
         End If
-        If FalseSignalMode = 3 Then
+        If FalseSignalMode = LONGESTON Then
             PrintLine(1, vbTab & "False Signal Mode                  " & vbTab & "Longest ON")
         End If
-        If FalseSignalMode = 4 Then
+        If FalseSignalMode = FIRSTON Then
             PrintLine(1, vbTab & "False Signal Mode                  " & vbTab & "First ON")
         End If
-        If FalseSignalMode = 5 Then
+        If FalseSignalMode = SKIPFALSE Then
             PrintLine(1, vbTab & "False Signal Mode                  " & vbTab & "Skip false")
         End If
-        ' Only -1 counts as metric. Every other value is reported as imperial.
-        If UNITS = -1 Then
+        ' Only METRIC counts as metric. Every other value is reported as imperial.
+        If UNITS = METRIC Then
             PrintLine(1, vbTab & "Units of Measurement                  " & vbTab & "Metric")
         Else
             PrintLine(1, vbTab & "Units of Measurement                  " & vbTab & "Imperial")
         End If
 
         ' Only a value of 1 is reported as yes, for this setting and the end-of-test sound.
-        If GateSound = 1 Then
+        If GateSound = BooleanVariable.True Then
             PrintLine(1, vbTab & "Play sound on switch change          " & vbTab & "yes")
         Else
             PrintLine(1, vbTab & "Play sound on switch change          " & vbTab & "no")
         End If
-        If PlayTestEndSound = 1 Then
+        If PlayTestEndSound = BooleanVariable.True Then
             PrintLine(1, vbTab & "Play sound at end of test             " & vbTab & "yes")
         Else
             PrintLine(1, vbTab & "Play sound at end of test             " & vbTab & "no")

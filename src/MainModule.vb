@@ -120,8 +120,8 @@ Module MainModule
         PlayTestEndSound = CShort(Val(ReadWriteConfig.GetFromINI("Miscellaneous", "PlayTestEndSound", "1", ConfigFile)))
 
         UNITS = CShort(Val(ReadWriteConfig.GetFromINI("Miscellaneous", "UNITS", "1", ConfigFile)))
-        ' Only -1 means metric; the default of 1 and any other value give pounds.
-        If UNITS = -1 Then
+        ' Only METRIC gives kg; the default of 1 and any other value give pounds.
+        If UNITS = METRIC Then
             massunit = "kg"
         Else
             massunit = "lbs"
@@ -169,7 +169,7 @@ Module MainModule
         PlayTestEndSound = CShort(Val(GetSetting("KinematicMeasurementSystem", "Settings", "PlayTestEndSound", "1")))
         UNITS = CShort(Val(GetSetting("KinematicMeasurementSystem", "Settings", "UNITS", "1")))
 
-        If UNITS = -1 Then
+        If UNITS = METRIC Then
             massunit = "kg"
         Else
             massunit = "lbs"
@@ -291,7 +291,7 @@ Module MainModule
 
     End Sub
     Public Function FlightToHeight(ByRef flight As Single)
-        If UNITS = -1 Then
+        If UNITS = METRIC Then
             ' This is h = g t^2 / 8 with g = 9.81, so 9.81 / 8 = 1.22625. Example: a flight of 0.5
             ' s gives 0.3066 m.
             FlightToHeight = 1.22625 * flight * flight 'meters
@@ -302,8 +302,8 @@ Module MainModule
     End Function
     Public Function JumpPower(ByRef jumpheight As Single, ByRef contact As Single)
         Dim j As Single
-        ' Every value but -1 converts from inches, as FlightToHeight gives them.
-        If UNITS <> -1 Then
+        ' Every value but METRIC converts from inches, as FlightToHeight gives them.
+        If UNITS <> METRIC Then
             j = jumpheight * 2.54 / 100 'metres
         Else
             j = jumpheight
@@ -390,7 +390,7 @@ Module MainModule
                     countFalse = countFalse + 1
 
                     Select Case FalseSignalMode
-                        Case 1
+                        Case AVGONOFF
                             ' Mode 1 keeps the average of the two ON times and of the paired OFF
                             ' times. Example: ONs at 5000 and 5400 become one ON at 5200.
                             timeON(i - 1) = CInt((timeON(i) + timeON(i - 1)) / 2.0#)
@@ -405,7 +405,7 @@ Module MainModule
                             ' fixed when the loop began, so later passes reach the zeroed tail,
                             ' and the timeON(i) > 0 test skips those slots.
                             i = i - 1
-                        Case 2
+                        Case SECONDON
                             ' Mode 2 keeps the later pulse's times in the earlier slot; ShiftTimes
                             ' then removes the later slot.
                             timeON(i - 1) = timeON(i)
@@ -418,7 +418,7 @@ Module MainModule
                             i = i - 1
                         ' Mode 4 leaves the earlier pulse as it is, so only the ShiftTimes call
                         ' has an effect: it drops the later pulse.
-                        Case 4
+                        Case FIRSTON
                             timeON(i - 1) = timeON(i - 1)
 							
                             If OFFFirst Then
@@ -430,7 +430,7 @@ Module MainModule
                             i = i - 1
                         ' Mode 3 keeps whichever of the two pulses has the longer ON-to-OFF span,
                         ' using the OFF pairing chosen by OFFFirst.
-                        Case 3
+                        Case LONGESTON
                             If OFFFirst Then
                                 If timeOFF(i) - timeON(i - 1) < timeOFF(i + 1) - timeON(i) Then
                                     ' keep OFF first try more
@@ -454,7 +454,7 @@ Module MainModule
                             i = i - 1
                         ' Mode 5 keeps the earlier ON with the later OFF, so the two pulses become
                         ' one that spans both.
-                        Case 5
+                        Case SKIPFALSE
                             If OFFFirst Then
                                 timeOFF(i) = timeOFF(i + 1)
                             Else

@@ -220,7 +220,7 @@ Friend Class frmBalance
 
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)
 
-            If PlayTestEndSound = 1 Then
+            If PlayTestEndSound = BooleanVariable.True Then
                 Call TestEndSound()
             End If
 

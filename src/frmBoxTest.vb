@@ -206,7 +206,7 @@ Friend Class frmBoxTest
             cmdStart.Enabled = True
             cmdCopy.Focus()
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)
-            If PlayTestEndSound = 1 Then TestEndSound()
+            If PlayTestEndSound = BooleanVariable.True Then TestEndSound()
             ProcessJumps()
         End If
 

@@ -315,19 +315,19 @@ Friend Class frmDirector
         Do
             Randomize()
             direction = CShort(Int(4 * Rnd() + 1))
-            If direction = 1 And IDleft Then  'we have a left hit
+            If direction = DirectionDiscrete.dirLeft And IDleft Then  'we have a left hit
                 If leftcount <= rightcount + 0 = True Or IDright = False Then
                     Exit Do
                 End If
-            ElseIf direction = 2 And IDright Then 'we have a right hit
+            ElseIf direction = DirectionDiscrete.dirRight And IDright Then 'we have a right hit
                 If rightcount <= leftcount + 0 = True Or IDleft = False Then
                     Exit Do
                 End If
-            ElseIf direction = 3 And IDforeward Then 'we have a forward hit
+            ElseIf direction = DirectionDiscrete.dirFore And IDforeward Then 'we have a forward hit
                 If forecount <= backcount + 0 = True Or IDbackward = False Then
                     Exit Do
                 End If
-            ElseIf direction = 4 And IDbackward Then  'we have a back hit
+            ElseIf direction = DirectionDiscrete.dirBack And IDbackward Then  'we have a back hit
                 If backcount <= forecount + 0 = True Or IDforeward = False Then
                     Exit Do
                 End If

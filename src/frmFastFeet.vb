@@ -154,7 +154,7 @@ Friend Class frmFastFeet
             Me.cmdClose.Enabled = True
             Me.cmdCopy.Focus()
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)
-            If PlayTestEndSound = 1 Then
+            If PlayTestEndSound = BooleanVariable.True Then
                 Call TestEndSound()
             End If
         End If

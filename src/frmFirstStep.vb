@@ -217,7 +217,7 @@ Partial Friend Class frmFirstStep
         TimerFSQ.Enabled = False
         timerunning = False
         TimeStoppedButtons()
-        If PlayTestEndSound = 1 Then TestEndSound()
+        If PlayTestEndSound = BooleanVariable.True Then TestEndSound()
         frmFSQDisplay.Close()
         CalculateSummary()
         cmdCopyResults.Focus()
@@ -253,24 +253,24 @@ Partial Friend Class frmFirstStep
         StrArray(1) = timestr
         StrArray(2) = afterstr
         Select Case direction
-            Case 1
+            Case DirectionDiscrete.dirLeft
                 StrArray(3) = "Left"
                 leftcount = leftcount + 1
                 ' With Option Strict Off the formatted strings are converted back to Single for
                 ' the sums, so FormatToSecs must return text that parses as a number.
                 leftsum1 = leftsum1 + timestr
                 leftsum2 = leftsum2 + afterstr
-            Case 2
+            Case DirectionDiscrete.dirRight
                 StrArray(3) = "Right"
                 rightcount = rightcount + 1
                 rightsum1 = rightsum1 + timestr
                 rightsum2 = rightsum2 + afterstr
-            Case 3
+            Case DirectionDiscrete.dirFore
                 StrArray(3) = "Forward"
                 forecount = forecount + 1
                 foresum1 = foresum1 + timestr
                 foresum2 = foresum2 + afterstr
-            Case 4
+            Case DirectionDiscrete.dirBack
                 StrArray(3) = "Backward"
                 backcount = backcount + 1
                 backsum1 = backsum1 + timestr
@@ -343,24 +343,24 @@ Partial Friend Class frmFirstStep
             ' opposite, unless the opposite is off. Example: left 3, right 2 rejects left until
             ' right catches up. The loop has no other exit, so at least one tested flag must be
             ' true.
-            If direction = 1 And FSQleft Then
+            If direction = DirectionDiscrete.dirLeft And FSQleft Then
                 If leftcount <= rightcount Or Not FSQright Then Exit Do
-            ElseIf direction = 2 And FSQright Then 
+            ElseIf direction = DirectionDiscrete.dirRight And FSQright Then 
                 If rightcount <= leftcount Or Not FSQleft Then Exit Do
-            ElseIf direction = 3 And FSQforeward Then
+            ElseIf direction = DirectionDiscrete.dirFore And FSQforeward Then
                 If forecount <= backcount Or Not FSQback Then Exit Do
-            ElseIf direction = 4 And FSQbackward Then
+            ElseIf direction = DirectionDiscrete.dirBack And FSQbackward Then
                 If backcount <= forecount Or Not FSQfore Then Exit Do
             End If
         Loop
         Select Case direction
-            Case 1
+            Case DirectionDiscrete.dirLeft
                 frmFSQDisplay.LeftArrow()
-            Case 2
+            Case DirectionDiscrete.dirRight
                 frmFSQDisplay.RightArrow()
-            Case 3
+            Case DirectionDiscrete.dirFore
                 frmFSQDisplay.ForeArrow()
-            Case 4
+            Case DirectionDiscrete.dirBack
                 frmFSQDisplay.BackArrow()
         End Select
     End Sub

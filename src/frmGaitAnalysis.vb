@@ -236,7 +236,7 @@ Friend Class frmGaitAnalysis
         Else
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)
             Timer_Renamed.Enabled = False
-            If PlayTestEndSound = 1 Then TestEndSound()
+            If PlayTestEndSound = BooleanVariable.True Then TestEndSound()
             Me.Activate()
             cmdCopy.Enabled = True
             cmdCopy.Focus()

@@ -211,7 +211,7 @@ Friend Class frmJumpAnalysis
     Private Sub OptionJumpHeight_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptionJumpHeight.CheckedChanged
 
         If eventSender.Checked Then
-            If UNITS = -1 Then
+            If UNITS = METRIC Then
                 LabelTarget.Text = "target (m)"
             Else
                 LabelTarget.Text = "target (in)"
@@ -446,7 +446,7 @@ Friend Class frmJumpAnalysis
                 avgflight = avgflight + flight(i)
                 avgcon = avgcon + contact(i)
                 'calculate sum totals
-                If UNITS = -1 Then
+                If UNITS = METRIC Then
                     ' Work is m g h summed over jumps: 0.40 m at 70 kg gives 0.40 * 9.81 * 70 =
                     ' 274.7 J.
                     totalwork = totalwork + jumpheight(i) * 9.81 * (Athlete(CurrentAthlete).Bodymass)

@@ -235,19 +235,19 @@ Friend Class frmOptions
             ' The mode numbers are Average 1, SecondON 2, LongestON 3, FirstON 4 and SkipFalse 5.
             ' The same mapping is read back in frmOptions_Load. If no option is checked, the
             ' previous mode is kept.
-            FalseSignalMode = 1
+            FalseSignalMode = AVGONOFF
         End If
         If optLongestON.Checked = True Then
-            FalseSignalMode = 3
+            FalseSignalMode = LONGESTON
         End If
         If optSecondON.Checked = True Then
-            FalseSignalMode = 2
+            FalseSignalMode = SECONDON
         End If
         If optFirstON.Checked = True Then
-            FalseSignalMode = 4
+            FalseSignalMode = FIRSTON
         End If
         If optSkipFalse.Checked = True Then
-            FalseSignalMode = 5
+            FalseSignalMode = SKIPFALSE
         End If
 
         ' All four input radio buttons sit on TabPageGeneral, so at most one of these blocks runs.
@@ -340,10 +340,10 @@ Friend Class frmOptions
         chkGateSound.CheckState = GateSound
         chkSoundTestEnd.CheckState = PlayTestEndSound
 
-        ' -1 is what True becomes as a number, matching UNITS = optMetres.Checked in cmdOK_Click.
-        ' Any other value leaves both unit buttons unchecked.
-        If UNITS = -1 Then optMetres.Checked = True
-        If UNITS = 0 Then optInches.Checked = True
+        ' METRIC is what True becomes as a number, matching UNITS = optMetres.Checked in
+        ' cmdOK_Click. Any other value leaves both unit buttons unchecked.
+        If UNITS = METRIC Then optMetres.Checked = True
+        If UNITS = IMPERIAL Then optInches.Checked = True
 
         txtFalseSignalDelay.Text = Str(FalseSignalDelay)
 
@@ -407,11 +407,11 @@ Friend Class frmOptions
             chkIDright.CheckState = 0
         End If
 
-        If FalseSignalMode = 1 Then optAverage.Checked = True
-        If FalseSignalMode = 3 Then optLongestON.Checked = True
-        If FalseSignalMode = 2 Then optSecondON.Checked = True
-        If FalseSignalMode = 4 Then optFirstON.Checked = True
-        If FalseSignalMode = 5 Then optSkipFalse.Checked = True
+        If FalseSignalMode = AVGONOFF Then optAverage.Checked = True
+        If FalseSignalMode = LONGESTON Then optLongestON.Checked = True
+        If FalseSignalMode = SECONDON Then optSecondON.Checked = True
+        If FalseSignalMode = FIRSTON Then optFirstON.Checked = True
+        If FalseSignalMode = SKIPFALSE Then optSkipFalse.Checked = True
 
         ' If more than one flag is true, the later assignment wins and BlueTooth takes precedence.
         If serialinput = True Then optSerial.Checked = True
@@ -472,7 +472,7 @@ Friend Class frmOptions
 
         If eventSender.Checked Then
             If optInches.Checked = True Then
-                UNITS = 0
+                UNITS = IMPERIAL
             End If
         End If
 
@@ -499,7 +499,7 @@ Friend Class frmOptions
 
         If eventSender.Checked Then
             If optMetres.Checked = True Then
-                UNITS = -1
+                UNITS = METRIC
             End If
         End If
 

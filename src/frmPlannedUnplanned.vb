@@ -168,7 +168,7 @@ Friend Class frmPlannedUnplanned
 		''stop the timer, buttons and close the large display form
 		TimerID.Enabled = False
 		TimeStoppedButtons()
-		If PlayTestEndSound = 1 Then
+		If PlayTestEndSound = BooleanVariable.True Then
 			TestEndSound()
 		End If
 		frmFSQDisplay.Close()
@@ -285,22 +285,22 @@ Friend Class frmPlannedUnplanned
 		Do 
 			Randomize()
 			direction = VB.Int((4 * Rnd()) + 1)
-			If (direction = 1) And IDleft Then
+			If (direction = DirectionDiscrete.dirLeft) And IDleft Then
 				If (leftcount <= rightcount) Or Not IDright Then
 					Exit Do
 				End If
 			End If
-			If (direction = 2) And IDright Then
+			If (direction = DirectionDiscrete.dirRight) And IDright Then
 				If (rightcount <= leftcount) Or Not IDleft Then
 					Exit Do
 				End If
 			End If
-			If (direction = 3) And IDforeward Then
+			If (direction = DirectionDiscrete.dirFore) And IDforeward Then
 				If (forecount <= backcount) Or Not IDbackward Then
 					Exit Do
 				End If
 			End If
-			If (direction = 4) And IDbackward Then
+			If (direction = DirectionDiscrete.dirBack) And IDbackward Then
 				If (backcount <= forecount) Or Not IDforeward Then
 					Exit Do
 				End If
@@ -308,13 +308,13 @@ Friend Class frmPlannedUnplanned
 		Loop 
 		'show appropriate planned movements
 		Select Case direction
-			Case 1
+			Case DirectionDiscrete.dirLeft
 				frmFSQDisplay.LeftArrow()
-			Case 2
+			Case DirectionDiscrete.dirRight
 				frmFSQDisplay.RightArrow()
-			Case 3
+			Case DirectionDiscrete.dirFore
 				frmFSQDisplay.ForeArrow()
-			Case 4
+			Case DirectionDiscrete.dirBack
 				frmFSQDisplay.BackArrow()
 		End Select
 	End Sub
