@@ -140,7 +140,7 @@ DocSetupError:
         ' before the exceloutput test further down, which decides whether the squad window opens.
         If NTOS = False Then
             exceloutput = False
-            MsgBox("Excel output function not available for this version of Windows and/or Excel.  Function has been disabled.", 64, "Data output to Microsoft Excel not available")
+            MsgBox("Excel output function not available for this version of Windows and/or Excel.  Function has been disabled.", MsgBoxStyle.Information, "Data output to Microsoft Excel not available")
         End If
 
         'Check for installation of Microsoft excel and find version number
@@ -173,10 +173,10 @@ DocSetupError:
             ' An empty version is turned into "NOXP" so later code only has to test that one
             ' value.
             If XPVersion = "NOXP" Or XPVersion = "" Then
-                MsgBox("XP Version 4 or later interface has not been detected. KMS will use XPV3 interface (if available)", 0, "XPV4 or later interface NOT detected")
+                MsgBox("XP Version 4 or later interface has not been detected. KMS will use XPV3 interface (if available)", MsgBoxStyle.OkOnly, "XPV4 or later interface NOT detected")
                 XPVersion = "NOXP"
             Else
-                MsgBox(XPSystemInfo, 0, "XP Interface Detected")
+                MsgBox(XPSystemInfo, MsgBoxStyle.OkOnly, "XP Interface Detected")
             End If
         End If
 

@@ -46,9 +46,9 @@ Friend Class frmOptions
             Return Nothing
         End If
 
-        ' A CheckState of 0 is Unchecked; an indeterminate box counts as a chosen direction here.
-        If chkForeward.CheckState = 0 And chkBackward.CheckState = 0 And chkLeft.CheckState = 0 And chkRight.CheckState = 0 Then
-            MsgBox("A minimum of one direction must be selected for the First Step Quickness Test", 16, "FSQ setup problem")
+        ' An indeterminate box counts as a chosen direction here.
+        If chkForeward.CheckState = CheckState.Unchecked And chkBackward.CheckState = CheckState.Unchecked And chkLeft.CheckState = CheckState.Unchecked And chkRight.CheckState = CheckState.Unchecked Then
+            MsgBox("A minimum of one direction must be selected for the First Step Quickness Test", MsgBoxStyle.Critical, "FSQ setup problem")
             Return False
         Else
             Return True
@@ -61,8 +61,8 @@ Friend Class frmOptions
             Return False
         End If
 
-        If chkIDfore.CheckState = 0 And chkIDback.CheckState = 0 And chkIDleft.CheckState = 0 And chkIDright.CheckState = 0 Then
-            MsgBox("A minimum of one direction must be selected for the Intelligent Director Test", 16, "Intelligent Director setup problem")
+        If chkIDfore.CheckState = CheckState.Unchecked And chkIDback.CheckState = CheckState.Unchecked And chkIDleft.CheckState = CheckState.Unchecked And chkIDright.CheckState = CheckState.Unchecked Then
+            MsgBox("A minimum of one direction must be selected for the Intelligent Director Test", MsgBoxStyle.Critical, "Intelligent Director setup problem")
             Return False
         Else
             Return True
@@ -92,14 +92,14 @@ Friend Class frmOptions
         If Val(txtTargetTime.Text) >= 1.0# Then
             targettime = Val(txtTargetTime.Text)
         Else
-            MsgBox("Target time must be >= 1.0 seconds", 0, "Minimum Target Time")
+            MsgBox("Target time must be >= 1.0 seconds", MsgBoxStyle.OkOnly, "Minimum Target Time")
             Exit Sub
         End If
 
         If Val(txtTargetNumber.Text) >= 1.0# Then
             targetnumber = Val(txtTargetNumber.Text)
         Else
-            MsgBox("Target number must be >= 1 repetition", 0, "Minimum Target Number")
+            MsgBox("Target number must be >= 1 repetition", MsgBoxStyle.OkOnly, "Minimum Target Number")
             Exit Sub
         End If
 
@@ -107,7 +107,7 @@ Friend Class frmOptions
         If Val(txtFalseSignalDelay.Text) >= 1 Then
             FalseSignalDelay = Val(txtFalseSignalDelay.Text)
         Else
-            MsgBox("False signal delay must be >= 1 ms", 0, "Minimum False Signal Delay")
+            MsgBox("False signal delay must be >= 1 ms", MsgBoxStyle.OkOnly, "Minimum False Signal Delay")
             Exit Sub
         End If
 
@@ -125,7 +125,7 @@ Friend Class frmOptions
             ' Exactly 2.0 is accepted; zero and negative entries are not.
             boxheight = Val(txtBoxHeight.Text)
         Else
-            MsgBox("Box height must be more than 0 and less than 2.0 metres", 0, "Invalid Box Height")
+            MsgBox("Box height must be more than 0 and less than 2.0 metres", MsgBoxStyle.OkOnly, "Invalid Box Height")
             Exit Sub
         End If
 
@@ -134,7 +134,7 @@ Friend Class frmOptions
             ' Both ends are inclusive: 10 and 180 pass.
             boxtestduration = Val(txtBoxTestDuration.Text)
         Else
-            MsgBox("Duration of Box Test must be between 10 and 180 seconds", 0, "Invalid Box Test Duration")
+            MsgBox("Duration of Box Test must be between 10 and 180 seconds", MsgBoxStyle.OkOnly, "Invalid Box Test Duration")
             Exit Sub
         End If
 
@@ -143,72 +143,72 @@ Friend Class frmOptions
             ' Both ends are inclusive: 0 and 5000 ms pass.
             IDDelay = Val(txtIDDelay.Text)
         Else
-            MsgBox("Direction arrow delay for Intelligent Director must be between 0 and 5,000 milliseconds", 0, "Invalid direction delay")
+            MsgBox("Direction arrow delay for Intelligent Director must be between 0 and 5,000 milliseconds", MsgBoxStyle.OkOnly, "Invalid direction delay")
             Exit Sub
         End If
 
         'Get false signal automatic processing option
-        If chkFalseProcessON.CheckState = 0 Then
+        If chkFalseProcessON.CheckState = CheckState.Unchecked Then
             FalseSignalON = False
         Else
             FalseSignalON = True
         End If
 
         'Get FSQforeward 
-        If chkForeward.CheckState = 0 Then
+        If chkForeward.CheckState = CheckState.Unchecked Then
             FSQforeward = False
         Else
             FSQforeward = True
         End If
 
         'Get FSQbackward 
-        If chkBackward.CheckState = 0 Then
+        If chkBackward.CheckState = CheckState.Unchecked Then
             FSQbackward = False
         Else
             FSQbackward = True
         End If
         'Get FSQleft 
-        If chkLeft.CheckState = 0 Then
+        If chkLeft.CheckState = CheckState.Unchecked Then
             FSQleft = False
         Else
             FSQleft = True
         End If
 
         'Get FSQright 
-        If chkRight.CheckState = 0 Then
+        If chkRight.CheckState = CheckState.Unchecked Then
             FSQright = False
         Else
             FSQright = True
         End If
 
         'Get IDforeward 
-        If chkIDfore.CheckState = 0 Then
+        If chkIDfore.CheckState = CheckState.Unchecked Then
             IDforeward = False
         Else
             IDforeward = True
         End If
 
         'Get IDbackward 
-        If chkIDback.CheckState = 0 Then
+        If chkIDback.CheckState = CheckState.Unchecked Then
             IDbackward = False
         Else
             IDbackward = True
         End If
         'Get IDleft 
-        If chkIDleft.CheckState = 0 Then
+        If chkIDleft.CheckState = CheckState.Unchecked Then
             IDleft = False
         Else
             IDleft = True
         End If
 
         'Get IDright 
-        If chkIDright.CheckState = 0 Then
+        If chkIDright.CheckState = CheckState.Unchecked Then
             IDright = False
         Else
             IDright = True
         End If
 
-        If chkOutputExcel.CheckState = 0 Then
+        If chkOutputExcel.CheckState = CheckState.Unchecked Then
             exceloutput = False
         Else
             ' When the box is checked but NTOS is false, exceloutput keeps its earlier value. The
@@ -222,8 +222,8 @@ Friend Class frmOptions
         End If
 
         'Get firsttime
-        If CheckShowSetup.CheckState = 1 Then
-            ' Here only state 1 (Checked) counts, unlike the tests above, where any nonzero state
+        If CheckShowSetup.CheckState = CheckState.Checked Then
+            ' Here only Checked counts, unlike the tests above, where any state but Unchecked
             ' counts.
             firsttime = True
         Else
@@ -354,57 +354,57 @@ Friend Class frmOptions
         txtIDDelay.Text = Str(IDDelay)
 
         If FalseSignalON = True Then
-            chkFalseProcessON.CheckState = 1
+            chkFalseProcessON.CheckState = CheckState.Checked
         Else
-            chkFalseProcessON.CheckState = 0
+            chkFalseProcessON.CheckState = CheckState.Unchecked
         End If
 
         If FSQforeward = True Then
-            chkForeward.CheckState = 1
+            chkForeward.CheckState = CheckState.Checked
         Else
-            chkForeward.CheckState = 0
+            chkForeward.CheckState = CheckState.Unchecked
         End If
 
         If FSQbackward = True Then
-            chkBackward.CheckState = 1
+            chkBackward.CheckState = CheckState.Checked
         Else
-            chkBackward.CheckState = 0
+            chkBackward.CheckState = CheckState.Unchecked
         End If
 
         If FSQleft = True Then
-            chkLeft.CheckState = 1
+            chkLeft.CheckState = CheckState.Checked
         Else
-            chkLeft.CheckState = 0
+            chkLeft.CheckState = CheckState.Unchecked
         End If
 
         If FSQright = True Then
-            chkRight.CheckState = 1
+            chkRight.CheckState = CheckState.Checked
         Else
-            chkRight.CheckState = 0
+            chkRight.CheckState = CheckState.Unchecked
         End If
 
         If IDforeward = True Then
-            chkIDfore.CheckState = 1
+            chkIDfore.CheckState = CheckState.Checked
         Else
-            chkIDfore.CheckState = 0
+            chkIDfore.CheckState = CheckState.Unchecked
         End If
 
         If IDbackward = True Then
-            chkIDback.CheckState = 1
+            chkIDback.CheckState = CheckState.Checked
         Else
-            chkIDback.CheckState = 0
+            chkIDback.CheckState = CheckState.Unchecked
         End If
 
         If IDleft = True Then
-            chkIDleft.CheckState = 1
+            chkIDleft.CheckState = CheckState.Checked
         Else
-            chkIDleft.CheckState = 0
+            chkIDleft.CheckState = CheckState.Unchecked
         End If
 
         If IDright = True Then
-            chkIDright.CheckState = 1
+            chkIDright.CheckState = CheckState.Checked
         Else
-            chkIDright.CheckState = 0
+            chkIDright.CheckState = CheckState.Unchecked
         End If
 
         If FalseSignalMode = AVGONOFF Then optAverage.Checked = True
@@ -419,15 +419,15 @@ Friend Class frmOptions
         If BlueToothInput = True Then OptionBlueTooth.Checked = True
 
         If exceloutput = True Then
-            chkOutputExcel.CheckState = 1
+            chkOutputExcel.CheckState = CheckState.Checked
         Else
-            chkOutputExcel.CheckState = 0
+            chkOutputExcel.CheckState = CheckState.Unchecked
         End If
 
         If firsttime = True Then
-            CheckShowSetup.CheckState = 1
+            CheckShowSetup.CheckState = CheckState.Checked
         Else
-            CheckShowSetup.CheckState = 0
+            CheckShowSetup.CheckState = CheckState.Unchecked
         End If
 
         'Disable excel output option if not running on NTOS

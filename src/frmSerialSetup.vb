@@ -66,7 +66,7 @@ Friend Class frmSerialSetup
     ''' </summary>
     Private Sub cmdSetBuzzerDuration_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetBuzzerDuration.Click
         If Val(txtBuzzerDuration.Text) < 1 Or Val(txtBuzzerDuration.Text) > 255 Then
-            MsgBox("Buzzer duration must be between 1 and 255 (tenths of a second)", 0, "Invalid Buzzer Duration")
+            MsgBox("Buzzer duration must be between 1 and 255 (tenths of a second)", MsgBoxStyle.OkOnly, "Invalid Buzzer Duration")
             Exit Sub
         End If
         If serialinput Then
