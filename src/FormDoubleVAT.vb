@@ -268,11 +268,8 @@ Friend Class FormDoubleVAT
 
     Private Sub TimerVAT_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerVAT.Tick
 
-        Dim clear_sw As Boolean
         Dim timenow As Integer
-        clear_sw = False
-
-        ProcessFalseSignals(clear_sw)
+        ProcessFalseSignals(False)
 
         ' load both videos, hidden, at the start of each trial
         If videosloaded = False Then

@@ -328,11 +328,8 @@ Friend Class FormSimpleVAT
 
     Private Sub TimerVAT_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerVAT.Tick
 
-        Dim clear_sw As Boolean
         Dim timenow As Integer
-        clear_sw = False
-
-        ProcessFalseSignals(clear_sw)
+        ProcessFalseSignals(False)
 
         ' run the video loading or player, if loaded
         If video1loaded = False Then

@@ -112,7 +112,7 @@ Friend Class frmBalance
 
     Private Sub cmdProcessFalse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdProcessFalse.Click
         ' False signals must be removed before the totals are recalculated from the event arrays.
-        ProcessFalseSignals(1)
+        ProcessFalseSignals(True)
         CalcTotalTimes()
         Dim average As Single
         ' This frequency uses the full target duration, not the elapsed time the live display

@@ -130,8 +130,7 @@ Friend Class frmContact
         ' most recent signal very very error prone!!! so look for false signals
         ' limit allowed time between onsignal and off
         Static firstpass As Boolean
-        Dim getnew As Boolean = False
-        ProcessFalseSignals(getnew)
+        ProcessFalseSignals(False)
         ' firstpass used to time out 'on' time after a while in case mobile forgets to take it off and doesn't interfere with an active reading
         If timeOFF(countOFF) <= timeON(countON) Then
             If firstpass = True Then

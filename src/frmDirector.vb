@@ -356,9 +356,7 @@ Friend Class frmDirector
     ''' drops back to 50 ms.
     ''' </summary>
     Private Sub TimerID_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerID.Tick
-        Dim massload As Boolean = False
-
-        Call ProcessFalseSignals(massload)
+        Call ProcessFalseSignals(False)
 
         If timerunning Then
 

@@ -372,9 +372,7 @@ Partial Friend Class frmFirstStep
     ''' both contacts are seen.
     ''' </summary>
     Private Sub TimerFSQ_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerFSQ.Tick
-        Dim Reset As Boolean
-        Reset = False
-        ProcessFalseSignals(Reset)
+        ProcessFalseSignals(False)
         If timerunning Then
             'test for signal on
             If countON >= 1 And countOFF >= 2 Then

@@ -359,11 +359,9 @@ Friend Class frmPlannedUnplanned
 	
 	Private Sub TimerID_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerID.Tick
 		Dim MyDist As Single
-		Dim ClickCont As Boolean
 
 		''if a click rejected because too quick
-		ClickCont = False
-		ProcessFalseSignals(ClickCont)
+		ProcessFalseSignals(False)
         ' On the first tick only, a planned first trial shows its arrow straight away, since no
         ' earlier trial led up to it.
         If CODTrials = 0 And plan(1) And firstloop Then

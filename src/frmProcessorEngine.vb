@@ -7,7 +7,7 @@ Friend Class frmProcessorEngine
 	Inherits System.Windows.Forms.Form
 	
 	Private Sub cmdUpdate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUpdate.Click
-		ProcessFalseSignals((True))
+		ProcessFalseSignals(True)
 		' Str puts a leading space before non-negative counts: 12 shows as " 12".
 		lblCountON.Text = Str(ctON)
 		lblCountOFF.Text = Str(ctOFF)

@@ -50,8 +50,7 @@ Friend Class frmSprintTrainer
         FormFeedback.Hide()
     End Sub
     Private Sub TimerSprintTrainer_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerSprintTrainer.Tick
-        Dim falseswitch As Boolean = False
-        ProcessFalseSignals(falseswitch)
+        ProcessFalseSignals(False)
 
         '*** Display readiness
         If countON = 1 And countOFF = 0 Then lblTime.Text = "Ready"
