@@ -83,17 +83,13 @@ Friend Class FormSquad
     End Sub
 
     Private Sub FormSquad_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim StatusText As String
-
         ' If the file fails to open, the list stays empty and the title is not changed.
         If OpenExcelSquadFile() Then
             ' file opened correctly so get the number of athletes
             NumAthletes = CountAthletesInSquad()
-            StatusText = "Squad file loaded and number = " & Str(NumAthletes)
-            ReportStatus(StatusText)
+            ReportStatus("Squad file loaded and number = " & Str(NumAthletes))
         Else
-            StatusText = "Error loading squad file"
-            ReportStatus(StatusText)
+            ReportStatus("Error loading squad file")
             Exit Sub
         End If
 

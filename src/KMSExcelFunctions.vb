@@ -62,8 +62,7 @@ Module KMSExcelFunctions
         '
         If FormSquad.CommandEditSquadFile.Text = "Edit Squad File" Then
             If InStr(SquadFileName, "\") = 0 And Not IO.Path.IsPathRooted(SquadFileName) Then SquadFileName = ProgramDataDirectory & "\" & SquadFileName
-            Dim StringToDsplay As String = SquadFileName
-            System.Diagnostics.Process.Start(StringToDsplay)
+            System.Diagnostics.Process.Start(SquadFileName)
             FormSquad.CommandEditSquadFile.Text = "Refresh Squad List"
         Else
             If Not OpenExcelSquadFile() Then Exit Sub
@@ -108,9 +107,7 @@ Module KMSExcelFunctions
     '
 
     Public Sub SquadSearchStringChanged()
-        Dim listboxitem As Integer
-        '
-        listboxitem = FindAthlete()
+        FindAthlete()
     End Sub
     '
     ' ***********************************************************************************************************

@@ -11,13 +11,10 @@ Friend Class MainForm
     ''' </summary>
     Private Sub MainForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        Dim reply As Boolean
-        Dim regresult As String
-
         ' A failed search only shows a message. Loading goes on with whatever folders are already
         ' set.
         If FindProgramFolder() = False Then
-            reply = MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
+            MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
         End If
 
         'Read the config file into variables in memory
@@ -27,8 +24,7 @@ Friend Class MainForm
 
         ' Dir returns "" when nothing matches the path, so an empty result means the file is
         ' missing.
-        regresult = Dir(KMSDeclares.ConfigFile)
-        If regresult = "" Then
+        If Dir(KMSDeclares.ConfigFile) = "" Then
             ReportStatus("Configuration file has NOT been found at " & KMSDeclares.ConfigFile)
         Else
             ReportStatus("Configuration file has been FOUND at " & KMSDeclares.ConfigFile)
@@ -43,7 +39,7 @@ Friend Class MainForm
                 'Windows Vista and 7 make it extremely difficult to save ini files to Program Files directories. KMS 4.4.0 moves ini file to 
                 'Windows Application Data files. Older copies of KMS have stored the ini in the Program Directories.  Vista and 7 thus make it difficult to get KMS to see that ini file.
                 'Also, upgrades to KMS using the 'setup' program do not move the ini to the correct Windows directory.
-                reply = MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
+                MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
             End If
         End If
 
@@ -81,7 +77,7 @@ Friend Class MainForm
                 'Windows Vista and 7 make it extremely difficult to save ini files to Program Files directories. KMS 4.4.0 moves ini file to 
                 'Windows Application Data files. Older copies of KMS have stored the ini in the Program Directories.  Vista and 7 thus make it difficult to get KMS to see that ini file.
                 'Also, upgrades to KMS using the 'setup' program do not move the ini to the correct Windows directory.
-                reply = MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
+                MsgBox("KMS cannot find critical systems files and cannot resolve the problem. Please contact Contoso Sports", MsgBoxStyle.Critical, "Cannot find required system files")
             End If
         End If
 
@@ -708,8 +704,7 @@ DocSetupError:
         Exit Sub
 DiaErr1:
         frmDocument.Hide()
-        Dim reply As Short
-        reply = MsgBox("Error opening RTF Document File")
+        MsgBox("Error opening RTF Document File")
         Exit Sub
     End Sub
     Public Sub mnuFileClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileClose.Click

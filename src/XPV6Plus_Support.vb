@@ -43,13 +43,13 @@ Module XPV6Plus_Support
             HexByte = Asc(Right(InfoString, 1))
             XPSerialNum = (H5 \ 16) & (H5 And 15) & (H4 \ 16) & (H4 And 15) & (HexByte \ 16) & (HexByte And 15)
             'Get firmware version number. The decimal value in the second byte indicates the version No.
-            XPVersion = "V" & CDbl(H6) \ 16 & "." & ((H6) And 15)
+            XPVersion = "V" & H6 \ 16 & "." & (H6 And 15)
 
             'Add version and serial number to Info String.
             InfoString = "System Information" & vbLf
             ' Str puts a leading space before positive numbers, so a version byte of &H23 shows as
             ' "Version  2. 3".
-            InfoString = InfoString & "Version " & Str(CDbl(H6) \ 16) & "." & Str(CLng(H6) And 15) & vbLf
+            InfoString = InfoString & "Version " & Str(H6 \ 16) & "." & Str(H6 And 15) & vbLf
             InfoString = InfoString & "Serial No. " & XPSerialNum & vbLf
         End If
 

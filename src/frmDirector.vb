@@ -314,21 +314,21 @@ Friend Class frmDirector
         ' loop never exits.
         Do
             Randomize()
-            direction = CShort(Int(4 * Rnd() + 1))
+            direction = Int(4 * Rnd() + 1)
             If direction = DirectionDiscrete.dirLeft And IDleft Then  'we have a left hit
-                If leftcount <= rightcount + 0 = True Or IDright = False Then
+                If leftcount <= rightcount Or IDright = False Then
                     Exit Do
                 End If
             ElseIf direction = DirectionDiscrete.dirRight And IDright Then 'we have a right hit
-                If rightcount <= leftcount + 0 = True Or IDleft = False Then
+                If rightcount <= leftcount Or IDleft = False Then
                     Exit Do
                 End If
             ElseIf direction = DirectionDiscrete.dirFore And IDforeward Then 'we have a forward hit
-                If forecount <= backcount + 0 = True Or IDbackward = False Then
+                If forecount <= backcount Or IDbackward = False Then
                     Exit Do
                 End If
             ElseIf direction = DirectionDiscrete.dirBack And IDbackward Then  'we have a back hit
-                If backcount <= forecount + 0 = True Or IDforeward = False Then
+                If backcount <= forecount Or IDforeward = False Then
                     Exit Do
                 End If
             End If

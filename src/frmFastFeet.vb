@@ -116,7 +116,7 @@ Friend Class frmFastFeet
 
         ' The designer enables the timer, so it is switched off here until Start is pressed.
         Timer_Renamed.Enabled = False
-        Call checktargettime(CShort(10))
+        Call checktargettime(10)
         ' This makes the first trial saved from this form write the title and header rows.
         testnew = True
     End Sub

@@ -173,7 +173,7 @@ Friend Class frmGaitAnalysis
         End If
         ' Milliseconds left, counted from the first strike rather than from pressing Start. For
         ' example, with targettime 20 and 7500 ms elapsed, this gives 20000 - 7500 = 12500.
-        timeremaining = (CSng(targettime * 1000) - (timeGetTime - GaitStarttime))
+        timeremaining = (targettime * 1000 - (timeGetTime - GaitStarttime))
         ' Recalculates only when every landing has a matching lift-off, meaning the foot is off
         ' the mat. The totals are rebuilt from scratch each time.
         If countOFF = countON Then '  finished last test
@@ -210,10 +210,10 @@ Friend Class frmGaitAnalysis
             ' All four averages are updated together only once each count is non-zero. Until then
             ' they keep the zeros set by Start.
             If (lccount <> 0 And lfcount <> 0 And rfcount <> 0 And rccount <> 0) Then
-                leftcontact = CSng(lctime / lccount)
-                leftflight = CSng(lftime / lfcount)
-                rightflight = CSng(rftime / rfcount)
-                rightcontact = CSng(rctime / rccount)
+                leftcontact = lctime / lccount
+                leftflight = lftime / lfcount
+                rightflight = rftime / rfcount
+                rightcontact = rctime / rccount
             End If
             lblRightFlight.Text = Format$(rightflight, "####0")
             lblRightContact.Text = Format$(rightcontact, "####0")
@@ -224,10 +224,10 @@ Friend Class frmGaitAnalysis
             ' Every divisor below is checked here, so no ratio divides by zero. Ratios are shown
             ' to two decimals, e.g. flight 120 / contact 240 gives 0.50.
             If (rightcontact <> 0) And (leftcontact <> 0) And (rightflight <> 0) And (rightcontact <> 0) Then
-                lblRightFC.Text = Format$(CSng(rightflight / rightcontact), ("####0.00"))
-                lblLeftFC.Text = Format$(CSng(leftflight / leftcontact), ("####0.00"))
-                lblLRFlight.Text = Format$(CSng(leftflight / rightflight), ("####0.00"))
-                lblLRContact.Text = Format$(CSng(leftcontact / rightcontact), ("####0.00"))
+                lblRightFC.Text = Format$(rightflight / rightcontact, "####0.00")
+                lblLeftFC.Text = Format$(leftflight / leftcontact, "####0.00")
+                lblLRFlight.Text = Format$(leftflight / rightflight, "####0.00")
+                lblLRContact.Text = Format$(leftcontact / rightcontact, "####0.00")
             End If
         End If
         ' When time runs out the timer stops, and only then is Save Trial enabled and focused.

@@ -43,7 +43,7 @@ Friend Class frmMultiGate
 	
 	Private Sub CommandEditGateSetp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandEditGateSetp.Click
 		
-		If InStr(GateSetupFile, "\") = CDbl("0") And Not IO.Path.IsPathRooted(GateSetupFile) Then
+		If InStr(GateSetupFile, "\") = 0 And Not IO.Path.IsPathRooted(GateSetupFile) Then
 			ShellEx(ProgramDataDirectory & "\" & GateSetupFile, EShellShowConstants.essSW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
 		Else
 			ShellEx(GateSetupFile, EShellShowConstants.essSW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
@@ -87,7 +87,7 @@ Friend Class frmMultiGate
 		
 		' A name with no backslash that is not a full path is taken as relative to
 		' ProgramDataDirectory, and it is stored back as a full path.
-		If InStr(GateSetupFile, "\") = CDbl("0") And Not IO.Path.IsPathRooted(GateSetupFile) Then
+		If InStr(GateSetupFile, "\") = 0 And Not IO.Path.IsPathRooted(GateSetupFile) Then
 			GateSetupFile = ProgramDataDirectory & "\" & GateSetupFile
 		End If
 		Try

@@ -233,7 +233,7 @@ invalidport:
         intval = val3 + val2 * 256 + val1 * 256 * 256
 
         ' Newest record goes at the top of the raw-input box.
-        TextBoxSerialInput.Text = Str(nchar) & "   " & Str(val1) & "   " & Str(val2) & "   " & Str(CDbl(val3)) & "   " & ControlChars.CrLf & TextBoxSerialInput.Text
+        TextBoxSerialInput.Text = Str(nchar) & "   " & Str(val1) & "   " & Str(val2) & "   " & Str(val3) & "   " & ControlChars.CrLf & TextBoxSerialInput.Text
 
         switchbyte = nchar
         XPTime = intval
