@@ -19,7 +19,7 @@ Partial Class frmBalance
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents cmdProcessFalse As System.Windows.Forms.Button
     Public WithEvents cmdCopy As System.Windows.Forms.Button
-    Public WithEvents Timer_Renamed As System.Windows.Forms.Timer
+    Public WithEvents TimerBalance As System.Windows.Forms.Timer
     Public WithEvents cmdStart As System.Windows.Forms.Button
     Public WithEvents cmdClose As System.Windows.Forms.Button
     Public WithEvents lblRatio As System.Windows.Forms.Label
@@ -47,7 +47,7 @@ Partial Class frmBalance
         Me.lblContacts = New System.Windows.Forms.Label
         Me.cmdProcessFalse = New System.Windows.Forms.Button
         Me.cmdCopy = New System.Windows.Forms.Button
-        Me.Timer_Renamed = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerBalance = New System.Windows.Forms.Timer(Me.components)
         Me.cmdStart = New System.Windows.Forms.Button
         Me.cmdClose = New System.Windows.Forms.Button
         Me.Label3 = New System.Windows.Forms.Label
@@ -148,9 +148,9 @@ Partial Class frmBalance
         Me.cmdCopy.Text = "S&ave Trial"
         Me.cmdCopy.UseVisualStyleBackColor = False
         '
-        'Timer_Renamed
+        'TimerBalance
         '
-        Me.Timer_Renamed.Interval = 20
+        Me.TimerBalance.Interval = 20
         '
         'cmdStart
         '

@@ -131,7 +131,7 @@ Friend Class frmBalance
     Private Sub cmdStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStart.Click
         'Start test button
         InitialiseCounters()
-        Timer_Renamed.Enabled = True
+        TimerBalance.Enabled = True
         starttime = timeGetTime()
         TotalOn = 0
         TotalOff = 0
@@ -155,7 +155,7 @@ Friend Class frmBalance
         Me.Height = 338
         InitialiseCounters()
         frmTimeDisplay.Show()
-        Timer_Renamed.Enabled = False
+        TimerBalance.Enabled = False
         'Stop timer
         Call checktargettime(10)
         ' Makes the first saved trial write spreadsheet headings.
@@ -165,11 +165,11 @@ Friend Class frmBalance
     Private Sub frmBalance_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The timer is stopped before the display form closes because each tick writes to
         ' frmTimeDisplay.
-        Timer_Renamed.Enabled = False
+        TimerBalance.Enabled = False
         frmTimeDisplay.Close()
     End Sub
 
-    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
+    Private Sub TimerBalance_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerBalance.Tick
         'Gets called about every 20 ms while test is in progress
         '
         'Timer event, is called every 0.02 seconds. This event:
@@ -212,7 +212,7 @@ Friend Class frmBalance
         Else
             'end the test sequence......time has expired
             'so stop timer
-            Timer_Renamed.Enabled = False
+            TimerBalance.Enabled = False
             cmdCopy.Enabled = True
             cmdStart.Enabled = True
             cmdClose.Enabled = True

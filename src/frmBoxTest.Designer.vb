@@ -18,7 +18,7 @@
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents Frame1 As System.Windows.Forms.GroupBox
     Public WithEvents cmdCopy As System.Windows.Forms.Button
-    Public WithEvents Timer_Renamed As System.Windows.Forms.Timer
+    Public WithEvents TimerBoxTest As System.Windows.Forms.Timer
     Public WithEvents cmdStart As System.Windows.Forms.Button
     Public WithEvents cmdClose As System.Windows.Forms.Button
     Public WithEvents Label7 As System.Windows.Forms.Label
@@ -61,7 +61,7 @@
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.cmdCopy = New System.Windows.Forms.Button
-        Me.Timer_Renamed = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerBoxTest = New System.Windows.Forms.Timer(Me.components)
         Me.cmdStart = New System.Windows.Forms.Button
         Me.cmdClose = New System.Windows.Forms.Button
         Me.Label7 = New System.Windows.Forms.Label
@@ -351,9 +351,9 @@
         Me.cmdCopy.Text = "&Save Trial"
         Me.cmdCopy.UseVisualStyleBackColor = False
         '
-        'Timer_Renamed
+        'TimerBoxTest
         '
-        Me.Timer_Renamed.Enabled = True
+        Me.TimerBoxTest.Enabled = True
         '
         'cmdStart
         '

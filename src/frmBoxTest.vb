@@ -144,7 +144,7 @@ Friend Class frmBoxTest
         ' Starting a run restores the caption so it no longer reads "Trial Saved".
         cmdCopy.Text = "&Save Trial"
         cmdCopy.Focus()
-        Timer_Renamed.Enabled = True
+        TimerBoxTest.Enabled = True
 
     End Sub
 
@@ -162,7 +162,7 @@ Friend Class frmBoxTest
         frmTimeDisplay.Show()
         ' The designer leaves the timer enabled. Turning it off here keeps Tick from running
         ' before Start has set boxstarttime.
-        Timer_Renamed.Enabled = False
+        TimerBoxTest.Enabled = False
         checktargettime(10)
         ' The first Excel write from this form adds a title row and a heading row before the data.
         testnew = True
@@ -172,12 +172,12 @@ Friend Class frmBoxTest
 
     Private Sub frmBoxTest_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'Disable the timer before window closes
-        Timer_Renamed.Enabled = False
+        TimerBoxTest.Enabled = False
         ' Tick writes to frmTimeDisplay, so the timer is stopped first.
         frmTimeDisplay.Close()
     End Sub
 
-    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
+    Private Sub TimerBoxTest_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerBoxTest.Tick
 
         ProcessFalseSignals(True)
 
@@ -202,7 +202,7 @@ Friend Class frmBoxTest
         Else
             ' The final tick skips UpdateSegmentCounts, so the counts keep the values from the
             ' last tick that still had time remaining.
-            Timer_Renamed.Enabled = False
+            TimerBoxTest.Enabled = False
             cmdStart.Enabled = True
             cmdCopy.Focus()
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)

@@ -21,7 +21,7 @@ Partial Class frmFastFeet
     Private components As System.ComponentModel.IContainer
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents cmdCopy As System.Windows.Forms.Button
-    Public WithEvents Timer_Renamed As System.Windows.Forms.Timer
+    Public WithEvents TimerFastFeet As System.Windows.Forms.Timer
     Public WithEvents cmdStart As System.Windows.Forms.Button
     Public WithEvents cmdClose As System.Windows.Forms.Button
     Public WithEvents lblFrequency As System.Windows.Forms.Label
@@ -36,7 +36,7 @@ Partial Class frmFastFeet
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmFastFeet))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.cmdCopy = New System.Windows.Forms.Button()
-        Me.Timer_Renamed = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerFastFeet = New System.Windows.Forms.Timer(Me.components)
         Me.cmdStart = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
         Me.lblFrequency = New System.Windows.Forms.Label()
@@ -58,9 +58,9 @@ Partial Class frmFastFeet
         Me.cmdCopy.Text = "&Save Trial"
         Me.cmdCopy.UseVisualStyleBackColor = False
         '
-        'Timer_Renamed
+        'TimerFastFeet
         '
-        Me.Timer_Renamed.Enabled = True
+        Me.TimerFastFeet.Enabled = True
         '
         'cmdStart
         '

@@ -98,7 +98,7 @@ Friend Class frmFastFeet
         cmdCopy.Enabled = False
         cmdCopy.Text = "&Save Trial"
 
-        Timer_Renamed.Enabled = True
+        TimerFastFeet.Enabled = True
 
     End Sub
 
@@ -115,18 +115,18 @@ Friend Class frmFastFeet
         frmTimeDisplay.Show()
 
         ' The designer enables the timer, so it is switched off here until Start is pressed.
-        Timer_Renamed.Enabled = False
+        TimerFastFeet.Enabled = False
         Call checktargettime(10)
         ' This makes the first trial saved from this form write the title and header rows.
         testnew = True
     End Sub
 
     Private Sub frmFastFeet_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Timer_Renamed.Enabled = False
+        TimerFastFeet.Enabled = False
         frmTimeDisplay.Close()
     End Sub
 
-    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
+    Private Sub TimerFastFeet_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerFastFeet.Tick
         Dim frequency As Single
 
         ProcessFalseSignals(False)
@@ -148,7 +148,7 @@ Friend Class frmFastFeet
         Else
             ' The timer is stopped first so that later ticks cannot repeat the end actions or the
             ' sound.
-            Timer_Renamed.Enabled = False
+            TimerFastFeet.Enabled = False
             Me.cmdCopy.Enabled = True
             Me.cmdStart.Enabled = True
             Me.cmdClose.Enabled = True

@@ -28,7 +28,7 @@ Partial Class frmFirstTime
 	Public WithEvents OptionXPV6Plus As System.Windows.Forms.RadioButton
 	Public WithEvents OptionXPV34 As System.Windows.Forms.RadioButton
 	Public WithEvents Frame6or7 As System.Windows.Forms.GroupBox
-	Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+	Public WithEvents CommandCancel As System.Windows.Forms.Button
 	Public WithEvents OKButton As System.Windows.Forms.Button
 	Public WithEvents PictureBMS As System.Windows.Forms.PictureBox
 	Public WithEvents LabelInterfacePluggedIn As System.Windows.Forms.Label
@@ -52,7 +52,7 @@ Partial Class frmFirstTime
         Me.TextBoxComportManualEntry = New System.Windows.Forms.TextBox()
         Me.FrameCommPort = New System.Windows.Forms.GroupBox()
         Me.Frame6or7 = New System.Windows.Forms.GroupBox()
-        Me.CancelButton_Renamed = New System.Windows.Forms.Button()
+        Me.CommandCancel = New System.Windows.Forms.Button()
         Me.OKButton = New System.Windows.Forms.Button()
         Me.PictureBMS = New System.Windows.Forms.PictureBox()
         Me.LabelInterfacePluggedIn = New System.Windows.Forms.Label()
@@ -206,18 +206,18 @@ Partial Class frmFirstTime
         Me.Frame6or7.TabStop = False
         Me.Frame6or7.Text = "What is the interface you will be using?"
         '
-        'CancelButton_Renamed
+        'CommandCancel
         '
-        Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton_Renamed.Location = New System.Drawing.Point(380, 342)
-        Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
-        Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CancelButton_Renamed.Size = New System.Drawing.Size(81, 25)
-        Me.CancelButton_Renamed.TabIndex = 1
-        Me.CancelButton_Renamed.Text = "Cancel"
-        Me.CancelButton_Renamed.UseVisualStyleBackColor = False
+        Me.CommandCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.CommandCancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CommandCancel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CommandCancel.Location = New System.Drawing.Point(380, 342)
+        Me.CommandCancel.Name = "CommandCancel"
+        Me.CommandCancel.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CommandCancel.Size = New System.Drawing.Size(81, 25)
+        Me.CommandCancel.TabIndex = 1
+        Me.CommandCancel.Text = "Cancel"
+        Me.CommandCancel.UseVisualStyleBackColor = False
         '
         'OKButton
         '
@@ -283,7 +283,7 @@ Partial Class frmFirstTime
         Me.Controls.Add(Me.CheckDontShow)
         Me.Controls.Add(Me.FrameCommPort)
         Me.Controls.Add(Me.Frame6or7)
-        Me.Controls.Add(Me.CancelButton_Renamed)
+        Me.Controls.Add(Me.CommandCancel)
         Me.Controls.Add(Me.OKButton)
         Me.Controls.Add(Me.PictureBMS)
         Me.Controls.Add(Me.LabelInterfacePluggedIn)

@@ -50,7 +50,7 @@ Partial Friend Class frmFirstTime
 		
 	End Sub
 	
-    Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+    Private Sub CommandCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandCancel.Click
 		'acts just in the same way as X button
 
         Me.Close()

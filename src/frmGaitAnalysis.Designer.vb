@@ -29,7 +29,7 @@
 	Public WithEvents lblLeftFlight As System.Windows.Forms.Label
 	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
 	Public WithEvents cmdCopy As System.Windows.Forms.Button
-    Public WithEvents Timer_Renamed As System.Windows.Forms.Timer
+    Public WithEvents TimerGait As System.Windows.Forms.Timer
     Public WithEvents cmdStart As System.Windows.Forms.Button
     Public WithEvents cmdClose As System.Windows.Forms.Button
     Public WithEvents lblInfo As System.Windows.Forms.Label
@@ -62,7 +62,7 @@
         Me.lblLeftContact = New System.Windows.Forms.Label
         Me.lblLeftFlight = New System.Windows.Forms.Label
         Me.cmdCopy = New System.Windows.Forms.Button
-        Me.Timer_Renamed = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerGait = New System.Windows.Forms.Timer(Me.components)
         Me.cmdStart = New System.Windows.Forms.Button
         Me.cmdClose = New System.Windows.Forms.Button
         Me.Frame2 = New System.Windows.Forms.GroupBox
@@ -203,9 +203,9 @@
         Me.cmdCopy.Text = "&Save Trial"
         Me.cmdCopy.UseVisualStyleBackColor = False
         '
-        'Timer_Renamed
+        'TimerGait
         '
-        Me.Timer_Renamed.Enabled = True
+        Me.TimerGait.Enabled = True
         '
         'cmdStart
         '

@@ -129,7 +129,7 @@ Friend Class frmGaitAnalysis
         leftflight = 0
         rightflight = 0
         InitialiseCounters()
-        Timer_Renamed.Enabled = True
+        TimerGait.Enabled = True
         lblInfo.Text = "Instruct the subject to step onto the mat with the right foot and continue jogging"
     End Sub
 
@@ -142,7 +142,7 @@ Friend Class frmGaitAnalysis
         InitialiseCounters()
         ' The designer enables the timer, so it is switched off here and only Start turns it back
         ' on.
-        Timer_Renamed.Enabled = False
+        TimerGait.Enabled = False
         checktargettime(20)
         cmdReset_Click(cmdReset, New System.EventArgs())
         frmTimeDisplay.Show()
@@ -151,7 +151,7 @@ Friend Class frmGaitAnalysis
     Private Sub frmGaitAnalysis_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The timer stops before the time display closes, because each tick writes to that
         ' display.
-        Timer_Renamed.Enabled = False
+        TimerGait.Enabled = False
         frmTimeDisplay.Close()
     End Sub
     ''' <summary>
@@ -159,7 +159,7 @@ Friend Class frmGaitAnalysis
     ''' must land on the mat with the right foot first. A flight is the gap from the previous
     ''' lift-off to this landing, and it is credited to the leg that lifted off.
     ''' </summary>
-    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
+    Private Sub TimerGait_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerGait.Tick
         Dim n As Short
         ' Set while the strike list is summed: a tick due during its DoEvents waits for the next.
         Static summing As Boolean
@@ -235,7 +235,7 @@ Friend Class frmGaitAnalysis
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(timeremaining)
         Else
             frmTimeDisplay.lblTimeRemaining.Text = FormatTime(0)
-            Timer_Renamed.Enabled = False
+            TimerGait.Enabled = False
             If PlayTestEndSound = BooleanVariable.True Then TestEndSound()
             Me.Activate()
             cmdCopy.Enabled = True

@@ -121,16 +121,16 @@ Public Class TimedTestsTests
                  SwitchOn(1000)
                  Assert.True(WaitFor(Function() gait.lblInfo.Text.StartsWith("Timing"), 3))
                  SwitchOff(1250) : SwitchOn(1400) : SwitchOff(1620) : SwitchOn(1800) : SwitchOff(2050)
-                 Assert.True(WaitFor(Function() Not gait.Timer_Renamed.Enabled, 3))
+                 Assert.True(WaitFor(Function() Not gait.TimerGait.Enabled, 3))
                  Assert.Equal({"150", "250", "180", "220"}, {gait.lblRightFlight.Text, gait.lblRightContact.Text, gait.lblLeftFlight.Text, gait.lblLeftContact.Text})
                  Assert.Equal({"0.60", "0.82", "1.20", "0.88"}, {gait.lblRightFC.Text, gait.lblLeftFC.Text, gait.lblLRFlight.Text, gait.lblLRContact.Text})
 
                  ' A tick due while the strikes are summed (here posted before a tick) waits for
                  ' the next one, so each strike counts once.
                  gait.cmdStart.PerformClick()
-                 gait.Timer_Renamed.Stop()
+                 gait.TimerGait.Stop()
                  SwitchOn(1000) : SwitchOff(1250) : SwitchOn(1400) : SwitchOff(1620) : SwitchOn(1800) : SwitchOff(2050)
-                 Dim tick As Reflection.MethodInfo = GetType(frmGaitAnalysis).GetMethod("Timer_Renamed_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 Dim tick As Reflection.MethodInfo = GetType(frmGaitAnalysis).GetMethod("TimerGait_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                  gait.BeginInvoke(Sub() tick.Invoke(gait, {Nothing, EventArgs.Empty}))
                  tick.Invoke(gait, {Nothing, EventArgs.Empty})
                  Assert.Equal({"2", "1"}, {gait.lblRightStrikeCount.Text, gait.lblLeftStrikeCount.Text})
