@@ -10,22 +10,22 @@ Module MainModule
 	''' False.
 	''' </summary>
 	Public Function SwitchStatus() As Boolean
-		Dim switchiswitch As Short
+		Dim switchbit As Short
 
 		If serialinput Or XPV6PlusInput Then
-			switchiswitch = (switchbyte And 1)
-			If switchiswitch = 1 Then
-				switchiswitch = 0
+			switchbit = (switchbyte And 1)
+			If switchbit = 1 Then
+				switchbit = 0
 			Else
-				switchiswitch = 1
+				switchbit = 1
 			End If
 		End If
 
 		If BlueToothInput Then
-			switchiswitch = CShort(currentswitch)
+			switchbit = CShort(currentswitch)
 		End If
 
-		If switchiswitch = 0 Then
+		If switchbit = 0 Then
 			SwitchStatus = False
 		Else
 			SwitchStatus = True
@@ -330,7 +330,7 @@ Module MainModule
 	Public Sub ProcessFalseSignals(ByRef doprocess As Boolean)
 
 		Dim i As Short
-		Dim x As Object
+		Dim largercount As Object
 		Dim OFFFirst As Boolean
 		Dim newON, newOFF As Boolean
 
@@ -370,9 +370,9 @@ Module MainModule
             countON = ctON
             countOFF = ctOFF
             If ctON > ctOFF Then
-                x = ctON
+                largercount = ctON
             Else
-                x = ctOFF
+                largercount = ctOFF
             End If
             ' When the first OFF is earlier than the first ON and is nonzero, OFF events lead.
             ' Each ON(i-1) then pairs with OFF(i) instead of OFF(i-1), which is why the modes
@@ -700,32 +700,32 @@ Module MainModule
             XPVersion = "NOXP"
         End If
 
-        Dim Version1
-        Dim Version2
-        Dim Version3
-        Dim SerialNumHI As String
+        Dim VersionByte
+        Dim SerialByte1
+        Dim SerialByte2
+        Dim SerialByte3 As String
         Dim Serial As String
 
-        Version1 = (Asc(Mid(tmpbuf, 2, 1)))
-        Version2 = (Asc(Mid(tmpbuf, 3, 1)))
-        Version3 = (Asc(Mid(tmpbuf, 4, 1)))
-        SerialNumHI = Asc(Right(tmpbuf, 1))
+        VersionByte = (Asc(Mid(tmpbuf, 2, 1)))
+        SerialByte1 = (Asc(Mid(tmpbuf, 3, 1)))
+        SerialByte2 = (Asc(Mid(tmpbuf, 4, 1)))
+        SerialByte3 = Asc(Right(tmpbuf, 1))
 
         ' Each byte gives two digits, its high and low nibble. Example: a byte of 35 gives "2"
         ' then "3".
-        Serial = Version2 \ 16 & (Version2 And 15) & Version3 \ 16 & (Version3 And 15) & SerialNumHI \ 16L & (SerialNumHI And 15L)
+        Serial = SerialByte1 \ 16 & (SerialByte1 And 15) & SerialByte2 \ 16 & (SerialByte2 And 15) & SerialByte3 \ 16L & (SerialByte3 And 15L)
         Dim msg As String = ""
-        Dim shortmsg As String = "V" & CStr(Version1 \ 16) & "." & CStr(Version1 And 15) & "  SN " & Serial
+        Dim shortmsg As String = "V" & CStr(VersionByte \ 16) & "." & CStr(VersionByte And 15) & "  SN " & Serial
         msg = ("System Information" & vbLf)
 
-        msg = msg & ("Version " & Str(Version1 \ 16) & "." & Str(Version1 And 15) & vbLf)
+        msg = msg & ("Version " & Str(VersionByte \ 16) & "." & Str(VersionByte And 15) & vbLf)
 
         msg = msg & ("Serial No. " & Serial & vbLf)
         msg = msg & "CommPort = " & frmTimer.SerialPort.PortName & " Settings: " & CStr(frmTimer.SerialPort.BaudRate) & CStr(frmTimer.SerialPort.Parity) & CStr(frmTimer.SerialPort.StopBits) & CStr(frmTimer.SerialPort.DataBits)
         XPSystemInfo = msg
         ' The high nibble is the major version and the low nibble the minor. Example: 35 gives
         ' "V2.3".
-        XPVersion = "V" & CStr(Version1 \ 16) & "." & CStr(Version1 And 15)
+        XPVersion = "V" & CStr(VersionByte \ 16) & "." & CStr(VersionByte And 15)
         XPSerialNum = Serial
     End Sub
 

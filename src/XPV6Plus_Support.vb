@@ -6,8 +6,8 @@ Module XPV6Plus_Support
     Public XPV6PlusString, XPV6PlusMessage As String
 
     Function GetXPV6PlusInfo() As String
-        Dim InfoString, HexByte As String
-        Dim H4, H5, H6 As String
+        Dim InfoString, SerialByte3 As String
+        Dim VersionByte, SerialByte1, SerialByte2 As String
         Dim Counter As Integer
         'Open USB Port
         USBModule.Open_USB_Port()
@@ -37,19 +37,19 @@ Module XPV6Plus_Support
         Else
             ' Byte 2 holds the version, bytes 3 and 4 and the last byte hold the serial; each byte
             ' yields two digits, one per nibble, so &H12 gives "12".
-            H6 = Asc(Mid(InfoString, 2, 1))
-            H5 = Asc(Mid(InfoString, 3, 1))
-            H4 = Asc(Mid(InfoString, 4, 1))
-            HexByte = Asc(Right(InfoString, 1))
-            XPSerialNum = (H5 \ 16) & (H5 And 15) & (H4 \ 16) & (H4 And 15) & (HexByte \ 16) & (HexByte And 15)
+            VersionByte = Asc(Mid(InfoString, 2, 1))
+            SerialByte1 = Asc(Mid(InfoString, 3, 1))
+            SerialByte2 = Asc(Mid(InfoString, 4, 1))
+            SerialByte3 = Asc(Right(InfoString, 1))
+            XPSerialNum = (SerialByte1 \ 16) & (SerialByte1 And 15) & (SerialByte2 \ 16) & (SerialByte2 And 15) & (SerialByte3 \ 16) & (SerialByte3 And 15)
             'Get firmware version number. The decimal value in the second byte indicates the version No.
-            XPVersion = "V" & H6 \ 16 & "." & (H6 And 15)
+            XPVersion = "V" & VersionByte \ 16 & "." & (VersionByte And 15)
 
             'Add version and serial number to Info String.
             InfoString = "System Information" & vbLf
             ' Str puts a leading space before positive numbers, so a version byte of &H23 shows as
             ' "Version  2. 3".
-            InfoString = InfoString & "Version " & Str(H6 \ 16) & "." & Str(H6 And 15) & vbLf
+            InfoString = InfoString & "Version " & Str(VersionByte \ 16) & "." & Str(VersionByte And 15) & vbLf
             InfoString = InfoString & "Serial No. " & XPSerialNum & vbLf
         End If
 

@@ -20,24 +20,24 @@ Friend Class frmDirector
 	End Sub
 
 	Private Sub cmdCopyResults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCopyResults.Click
-		Dim Text As String
+		Dim outstring As String
 		Dim j As Short
 		
-        Text = "Intelligent Director Test" & vbNewLine
-        Text = Text & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbNewLine
-        Text = Text & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbNewLine
+        outstring = "Intelligent Director Test" & vbNewLine
+        outstring = outstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbNewLine
+        outstring = outstring & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbNewLine
 		
-        Text = Text & "Trial" & vbTab & "Time" & vbTab & "Direction" & vbNewLine
+        outstring = outstring & "Trial" & vbTab & "Time" & vbTab & "Direction" & vbNewLine
         For j = 0 To ListViewDirector.Items.Count - 1
-			Text = Text & ListViewDirector.Items.Item(j).SubItems.Item(0).Text & vbTab
-			Text = Text & ListViewDirector.Items.Item(j).SubItems.Item(1).Text & vbTab
-			Text = Text & ListViewDirector.Items.Item(j).SubItems.Item(2).Text & vbTab
-			Text = Text & vbNewLine
+			outstring = outstring & ListViewDirector.Items.Item(j).SubItems.Item(0).Text & vbTab
+			outstring = outstring & ListViewDirector.Items.Item(j).SubItems.Item(1).Text & vbTab
+			outstring = outstring & ListViewDirector.Items.Item(j).SubItems.Item(2).Text & vbTab
+			outstring = outstring & vbNewLine
 		Next 
 		
-        Text = Text & vbNewLine & "SUMMARY" & vbNewLine
-        Text = Text & vbTab & "average time   " & vbTab & lblAverageTime.Text & vbNewLine
-        Text = Text & vbTab & "best time          " & vbTab & lblBestTime.Text & vbNewLine
+        outstring = outstring & vbNewLine & "SUMMARY" & vbNewLine
+        outstring = outstring & vbTab & "average time   " & vbTab & lblAverageTime.Text & vbNewLine
+        outstring = outstring & vbTab & "best time          " & vbTab & lblBestTime.Text & vbNewLine
 		
 		' Ratios are computed only when both sides have at least one trial, which avoids dividing
 		' by zero. For example, left average 2.0 s and right average 1.6 s give 1.25. The averages
@@ -47,20 +47,20 @@ Friend Class frmDirector
 			leftavg = leftsum / leftcount
 			rightavg = rightsum / rightcount
 			leftrightratio = leftavg / rightavg
-            Text = Text & vbTab & "left:right ratio   " & vbTab & Format(leftrightratio, "0.00") & vbNewLine
+            outstring = outstring & vbTab & "left:right ratio   " & vbTab & Format(leftrightratio, "0.00") & vbNewLine
 		End If
 		
 		If forecount >= 1 And backcount >= 1 Then
 			foreavg = foresum / forecount
 			backavg = backsum / backcount
 			forebackratio = foreavg / backavg
-            Text = Text & vbTab & "fore:back ratio   " & vbTab & Format(forebackratio, "0.00") & vbNewLine
+            outstring = outstring & vbTab & "fore:back ratio   " & vbTab & Format(forebackratio, "0.00") & vbNewLine
 		End If
 		
-        Text = Text & "   " & vbNewLine
+        outstring = outstring & "   " & vbNewLine
 		
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(Text)
+        My.Computer.Clipboard.SetText(outstring)
 		
 		Call PasteAndSave()
 		

@@ -74,11 +74,11 @@ Friend Class frmFSQDisplay
         LabelMessage.Visible = False
     End Sub
 	
-	Dim k As String
+	Dim lastmessage As String
 	Public Sub Message(ByRef msgtext As String)
 		' Text is only reassigned when it differs from the last message shown.
-		If k <> msgtext Then LabelMessage.Text = msgtext
-		k = msgtext
+		If lastmessage <> msgtext Then LabelMessage.Text = msgtext
+		lastmessage = msgtext
 		
 		PictureBoxBack.Visible = False
 		PictureBoxFore.Visible = False

@@ -202,9 +202,9 @@ Partial Friend Class frmFirstStep
         foresum2 = 0
         leftavg1 = 0 : rightavg1 = 0 : leftrightratio1 = 0 : foreavg1 = 0 : backavg1 = 0 : forebackratio1 = 0
         leftavg2 = 0 : rightavg2 = 0 : leftrightratio2 = 0 : foreavg2 = 0 : backavg2 = 0 : forebackratio2 = 0
-        ' The list holds this session's trials only, and h counts them from 0 again.
+        ' The list holds this session's trials only, and lasttrialadded counts them from 0 again.
         ListViewFirstStep.Items.Clear()
-        h = 0
+        lasttrialadded = 0
         InitialiseCounters()
         frmFSQDisplay.Show()
         TimerFSQ.Enabled = True
@@ -236,7 +236,7 @@ Partial Friend Class frmFirstStep
         ' Makes the first spreadsheet write from this form add its title and headings.
         testnew = True
     End Sub
-    Dim h As Short
+    Dim lasttrialadded As Short
     Private Sub UpdateGrid()
         'Writes results to grid and sets average and best values
         Dim timestr As String 'Time string
@@ -277,10 +277,10 @@ Partial Friend Class frmFirstStep
                 backsum2 = backsum2 + afterstr
         End Select
         newitem = New System.Windows.Forms.ListViewItem(StrArray)
-        ' h holds the last trial number added (Start sets it to 0), and a row is added only when
-        ' FSQTrials has grown past it. The direction counts and sums above are updated either way.
-        If FSQTrials > h Then ListViewFirstStep.Items.Add(newitem)
-        h = FSQTrials
+        ' A row is added only when FSQTrials has grown past lasttrialadded (Start sets it to 0). The
+        ' direction counts and sums above are updated either way.
+        If FSQTrials > lasttrialadded Then ListViewFirstStep.Items.Add(newitem)
+        lasttrialadded = FSQTrials
     End Sub
     Sub SetupList()
         'Sets up column headers for ListView
@@ -364,11 +364,11 @@ Partial Friend Class frmFirstStep
                 frmFSQDisplay.BackArrow()
         End Select
     End Sub
-    Dim i As Boolean
-    Dim j As Boolean
+    Dim holding As Boolean
+    Dim waited As Boolean
     ''' <summary>
-    ''' Polling state machine. While not timing, flag i marks that the athlete has been seen on the
-    ''' mat and a random hold has begun. While timing, flag j delays recording by one tick after
+    ''' Polling state machine. While not timing, holding marks that the athlete has been seen on the
+    ''' mat and a random hold has begun. While timing, waited delays recording by one tick after
     ''' both contacts are seen.
     ''' </summary>
     Private Sub TimerFSQ_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerFSQ.Tick
@@ -376,10 +376,10 @@ Partial Friend Class frmFirstStep
         If timerunning Then
             'test for signal on
             If countON >= 1 And countOFF >= 2 Then
-                ' The first tick that sees these counts only sets j. The trial is recorded on the
-                ' next tick, one 1000 ms interval later.
-                If Not j Then
-                    j = True
+                ' The first tick that sees these counts only sets waited. The trial is recorded on
+                ' the next tick, one 1000 ms interval later.
+                If Not waited Then
+                    waited = True
                 Else
                     timerunning = False
                     FSQTrials = FSQTrials + 1
@@ -391,7 +391,7 @@ Partial Friend Class frmFirstStep
                 End If
             End If
         Else
-            If Not i Then
+            If Not holding Then
                 ' The athlete counts as off the mat only when neither the switch nor the demo
                 ' mouse button is down.
                 If Not SwitchStatus() And Not frmFSQDisplay.mousestate Then
@@ -401,14 +401,14 @@ Partial Friend Class frmFirstStep
                     ' A random hold before the arrow keeps the cue from being anticipated. With
                     ' FSQDelay at 3000 this is 1001 to 4000 ms.
                     TimerFSQ.Interval = 1000 + Int(FSQDelay * Rnd() + 1)
-                    i = True
+                    holding = True
                 End If
             Else
-                ' Leaving the mat during the hold is a false start. Clearing i sends the next tick
-                ' back to waiting for step-on.
+                ' Leaving the mat during the hold is a false start. Clearing holding sends the next
+                ' tick back to waiting for step-on.
                 If Not SwitchStatus() And Not frmFSQDisplay.mousestate Then
                     frmFSQDisplay.Message("False Start" & Chr(13) & Chr(10) & "Step onto mat or into light beam")
-                    i = False
+                    holding = False
                 Else
                     ' Counters are cleared before the start time is seeded as ON entry 0, so
                     ' timeOFF(1) and timeON(1) later belong to this trial.
@@ -421,24 +421,24 @@ Partial Friend Class frmFirstStep
                     FSQstarttime = starttime
                     RandomDirection()
                     timerunning = True
-                    i = False
-                    j = False
+                    holding = False
+                    waited = False
                     TimerFSQ.Interval = 1000
                 End If
             End If
         End If
     End Sub
     Private Function StepOnMessage() As String
-        Dim str3 As String
-        str3 = ""
+        Dim message As String
+        message = ""
         If FSQTrials >= 1 Then
-            str3 = "Step Time: "
+            message = "Step Time: "
             ' Takes row FSQTrials - 1 as the last trial, which holds only while there is one row
             ' per trial.
-            str3 = str3 & ListViewFirstStep.Items(FSQTrials - 1).SubItems(1).Text & Chr(13) & Chr(10)
-            str3 = str3 & "2nd Time: " & ListViewFirstStep.Items(FSQTrials - 1).SubItems(2).Text & Chr(13) & Chr(10)
+            message = message & ListViewFirstStep.Items(FSQTrials - 1).SubItems(1).Text & Chr(13) & Chr(10)
+            message = message & "2nd Time: " & ListViewFirstStep.Items(FSQTrials - 1).SubItems(2).Text & Chr(13) & Chr(10)
         End If
-        str3 = str3 & "Step onto mat or into light beam"
-        StepOnMessage = str3
+        message = message & "Step onto mat or into light beam"
+        StepOnMessage = message
     End Function
 End Class

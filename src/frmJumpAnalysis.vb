@@ -253,7 +253,7 @@ Friend Class frmJumpAnalysis
         ' below matches on this tick; the summary, list and feedback below all depend on that.
         Dim i, lastcount As Short
         Dim tempitem(7) As String
-        Dim avgcon, avgMaxPower, avgabsPower, avgrelPower, sumfltcon, totalwork, maxflight, maxratio As Single
+        Dim avgcon, sumpower, avgabsPower, avgrelPower, sumfltcon, totalwork, maxheight, maxratio As Single
         Dim lv As ListViewItem
         Dim endtest As Boolean
 
@@ -436,9 +436,9 @@ Friend Class frmJumpAnalysis
 
             'summary calcs
             totalwork = 0
-            avgMaxPower = 0
+            sumpower = 0
             sumfltcon = 0
-            maxflight = 0
+            maxheight = 0
             maxratio = 0
             avgcon = 0
             If lastcount > 0 Then avgflight = 0
@@ -450,15 +450,13 @@ Friend Class frmJumpAnalysis
                     ' Work is m g h summed over jumps: 0.40 m at 70 kg gives 0.40 * 9.81 * 70 =
                     ' 274.7 J.
                     totalwork = totalwork + jumpheight(i) * 9.81 * (Athlete(CurrentAthlete).Bodymass)
-                    avgMaxPower = avgMaxPower + power(i)
+                    sumpower = sumpower + power(i)
                 Else 'USA convert measurements
                     totalwork = totalwork + ((jumpheight(i) * 2.54 / 100) * 9.81 * (Athlete(CurrentAthlete).Bodymass))
-                    avgMaxPower = avgMaxPower + power(i)
+                    sumpower = sumpower + power(i)
                 End If
 
-                ' maxflight holds the largest jump height, not a flight time; it fills
-                ' TextMaxHeight.
-                If jumpheight(i) >= maxflight Then maxflight = jumpheight(i)
+                If jumpheight(i) >= maxheight Then maxheight = jumpheight(i)
                 If ratio(i) >= maxratio Then maxratio = ratio(i)
             Next i
 
@@ -481,15 +479,15 @@ Friend Class frmJumpAnalysis
                 lastjumpcount = lastcount
 
                 avgflight = avgflight / lastcount
-                avgabsPower = avgMaxPower / lastcount
+                avgabsPower = sumpower / lastcount
                 ' Powers summing 6000 W over 3 jumps at 75 kg give 2000 W and 26.67 W/kg. Start
                 ' refuses a mass of 0, so the divisor is nonzero for a started test.
-                avgrelPower = avgMaxPower / Athlete(CurrentAthlete).Bodymass / lastcount
+                avgrelPower = sumpower / Athlete(CurrentAthlete).Bodymass / lastcount
 
                 txtAverageAbsPower.Text = Format(avgabsPower, "0.0")
                 txtAverageRelPower.Text = Format(avgrelPower, "0.00")
                 txtTotalWork.Text = Format(totalwork, "00.00")
-                TextMaxHeight.Text = Format(maxflight, "0.000")
+                TextMaxHeight.Text = Format(maxheight, "0.000")
                 TextMaxFltCon.Text = Format(maxratio, "0.000")
                 TextJump.Text = Format(lastcount, "0")
                 ' When jump 1 has no measured contact it is left out of the average: contacts 0,

@@ -72,7 +72,7 @@ Friend Class frmMultiGate
 		Dim x As Short
 		Dim exlApp As Object
 		Dim exlWkbk As Object ' workbook
-		Dim I As Object
+		Dim distancecell As Object
         ' Default gate setup parameters
         If exceloutput = False Then
             numgates = 5
@@ -103,10 +103,10 @@ Friend Class frmMultiGate
 			x = 0
 			Do 
 				gates(x).label = exlWkbk.Worksheets(1).Cells(x+2, 1).Value
-				I = exlWkbk.Worksheets(1).Cells(x+2, 2).Value
-				gates(x).distance = Val(I)
+				distancecell = exlWkbk.Worksheets(1).Cells(x+2, 2).Value
+				gates(x).distance = Val(distancecell)
 				x = x + 1
-			Loop While Val(I) > 0
+			Loop While Val(distancecell) > 0
 			numgates = x - 1
 		Catch myException As Exception
 					MsgBox("Cannot load Gate file. Click 'Load Gate Setup' to locate manually" & vbCrLf & vbCrLf & myException.Message)

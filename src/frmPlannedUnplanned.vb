@@ -197,9 +197,9 @@ Friend Class frmPlannedUnplanned
 		Dim newLVI As ListViewItem
 		Dim newString(3) As String
 		Dim NewTime As String
-		Dim tempNow As Integer
-		tempNow = timeON(2) - timeON(1)
-		NewTime = FormatToSecs(tempNow)
+		Dim trialtime As Integer
+		trialtime = timeON(2) - timeON(1)
+		NewTime = FormatToSecs(trialtime)
 		newString(0) = Str(CODTrials)
 		newString(1) = NewTime
 		newString(2) = directions(CODTrials)
@@ -208,13 +208,13 @@ Friend Class frmPlannedUnplanned
 		Select Case directions(CODTrials)
 			Case "left"
 				leftcount = leftcount + 1
-				leftsum = leftsum + tempNow / 1000
+				leftsum = leftsum + trialtime / 1000
 			Case "right"
 				rightcount = rightcount + 1
-				rightsum = rightsum + tempNow / 1000
+				rightsum = rightsum + trialtime / 1000
 			Case "fore"
 				forecount = forecount + 1
-				foresum = foresum + tempNow / 1000
+				foresum = foresum + trialtime / 1000
 		End Select
 		' The latest time, for the display's "Previous Time".
 		IDtime = NewTime
@@ -358,7 +358,7 @@ Friend Class frmPlannedUnplanned
 	End Sub
 	
 	Private Sub TimerID_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerID.Tick
-		Dim MyDist As Single
+		Dim speed As Single
 
 		''if a click rejected because too quick
 		ProcessFalseSignals(False)
@@ -381,11 +381,11 @@ Friend Class frmPlannedUnplanned
 			DelayOver = False
             ' Running speed in m/s from the gate distance and the last gate-to-gate time in ms,
             ' e.g. 2.0 m over 400 ms gives 5 m/s.
-            MyDist = Val(TextDistance.Text) / ((timeON(2) - timeON(1)) / 1000)
+            speed = Val(TextDistance.Text) / ((timeON(2) - timeON(1)) / 1000)
             ' The delay is the time needed to cover the delay distance at that speed, in ms: 2.0 m
             ' at 5 m/s gives 400 ms before the arrow appears.
             ' With no distance there is no speed to go by, and the arrow shows at once.
-            UnplannedDelay = If(MyDist > 0, (Val(TextDelayDistance.Text) / MyDist) * 1000, 0)
+            UnplannedDelay = If(speed > 0, (Val(TextDelayDistance.Text) / speed) * 1000, 0)
 		End If
 		If Not DelayOver And timeGetTime - starttime >= UnplannedDelay Then
 			DelayOver = True

@@ -56,20 +56,20 @@ Friend Class frmTimer
     Private Sub UpdateGrid()
 
         Dim ct As Short
-        Dim ctmin As Short
+        Dim ctmax As Short
 
         'Determine how many rows to display
         If ctON < ctOFF Then
-            ' ctmin holds the larger count, so every ON and OFF value gets a row.
-            ctmin = ctOFF
+            ' ctmax holds the larger count, so every ON and OFF value gets a row.
+            ctmax = ctOFF
         Else
-            ctmin = ctON
+            ctmax = ctON
         End If
 
-        TimingGrid.RowCount = ctmin + 1
+        TimingGrid.RowCount = ctmax + 1
 
         'Display Count and first gate time
-        For ct = 1 To ctmin
+        For ct = 1 To ctmax
             TimingGrid.Rows(ct - 1).Cells(0).Value = Str(ct)
         Next ct
 
