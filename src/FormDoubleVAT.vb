@@ -34,24 +34,24 @@ Friend Class FormDoubleVAT
         ' Clear clipboard and copy results to it
 
         ' first, create a string containing the results
-        resultstring = "Double Video Agility Test" & Chr(13) & Chr(10)
-        resultstring = resultstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
-        resultstring = resultstring & "Subject: " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname & "     Mass: " & Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00") & " " & KMSDeclares.massunit & Chr(13) & Chr(10)
-        resultstring = resultstring & "Trial" & Chr(9) & "Time 1" & Chr(9) & "Time 2" & Chr(9) & "Total" & Chr(9) & "Video 1" & Chr(9) & "Video 2" & Chr(13) & Chr(10)
+        resultstring = "Double Video Agility Test" & vbCrLf
+        resultstring = resultstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbCrLf
+        resultstring = resultstring & "Subject: " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname & "     Mass: " & Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00") & " " & KMSDeclares.massunit & vbCrLf
+        resultstring = resultstring & "Trial" & vbTab & "Time 1" & vbTab & "Time 2" & vbTab & "Total" & vbTab & "Video 1" & vbTab & "Video 2" & vbCrLf
 
         With ListViewVAT
             For i = 0 To .Items.Count - 1
                 For j = 0 To 5
-                    resultstring = resultstring & .Items(i).SubItems(j).Text & Chr(9)
+                    resultstring = resultstring & .Items(i).SubItems(j).Text & vbTab
                 Next j
-                resultstring = resultstring & Chr(13) & Chr(10)
+                resultstring = resultstring & vbCrLf
             Next i
         End With
 
-        resultstring = resultstring & Chr(13) & Chr(10) & "SUMMARY" & Chr(13) & Chr(10)
-        resultstring = resultstring & Chr(9) & "average total time" & Chr(9) & lblAverageTime.Text & Chr(13) & Chr(10)
-        resultstring = resultstring & Chr(9) & "best total time   " & Chr(9) & lblBestTime.Text & Chr(13) & Chr(10)
-        resultstring = resultstring & "   " & Chr(13) & Chr(10)
+        resultstring = resultstring & vbCrLf & "SUMMARY" & vbCrLf
+        resultstring = resultstring & vbTab & "average total time" & vbTab & lblAverageTime.Text & vbCrLf
+        resultstring = resultstring & vbTab & "best total time   " & vbTab & lblBestTime.Text & vbCrLf
+        resultstring = resultstring & "   " & vbCrLf
 
         ' next, clear the clipboard and put some text on it
         My.Computer.Clipboard.Clear()
@@ -350,7 +350,7 @@ Friend Class FormDoubleVAT
 
         If VATTrials >= 1 Then
             cmess = "Previous Videos: " & RemoveFilenameExtension(lastvideo1) & ", " & RemoveFilenameExtension(lastvideo2) & " Time: "
-            cmess = cmess & ListViewVAT.Items((VATTrials - 1)).SubItems(3).Text & Chr(13) & Chr(10)
+            cmess = cmess & ListViewVAT.Items((VATTrials - 1)).SubItems(3).Text & vbCrLf
             cmess = cmess & "Start next trial " & Format(VATTrials + 1, "0") & " of " & Format(targetnumber, "0")
         Else
             cmess = "Start when ready"

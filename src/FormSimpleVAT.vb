@@ -40,25 +40,25 @@ Friend Class FormSimpleVAT
         ' Clear clipboard and copy results to it
 
         ' first, create a string containing the results
-        resultstring = "Video Agility Test" & Chr(13) & Chr(10)
-        resultstring = resultstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
-        resultstring = resultstring & "Subject: " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname & "     Mass: " & Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00") & " " & KMSDeclares.massunit & Chr(13) & Chr(10)
-        resultstring = resultstring & "Trial" & Chr(9) & "Time" & Chr(9) & "Filename" & Chr(13) & Chr(10)
+        resultstring = "Video Agility Test" & vbCrLf
+        resultstring = resultstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbCrLf
+        resultstring = resultstring & "Subject: " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).PlayerID & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Firstname & " " & KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Surname & "     Mass: " & Format(KMSDeclares.Athlete(KMSDeclares.CurrentAthlete).Bodymass, "0.00") & " " & KMSDeclares.massunit & vbCrLf
+        resultstring = resultstring & "Trial" & vbTab & "Time" & vbTab & "Filename" & vbCrLf
 
         With ListViewVAT
             For i = 0 To .Items.Count - 1
-                resultstring = resultstring & .Items(i).SubItems(0).Text & Chr(9)
-                resultstring = resultstring & .Items(i).SubItems(1).Text & Chr(9)
-                resultstring = resultstring & .Items(i).SubItems(2).Text & Chr(9)
-                resultstring = resultstring & Chr(13) & Chr(10)
+                resultstring = resultstring & .Items(i).SubItems(0).Text & vbTab
+                resultstring = resultstring & .Items(i).SubItems(1).Text & vbTab
+                resultstring = resultstring & .Items(i).SubItems(2).Text & vbTab
+                resultstring = resultstring & vbCrLf
 
             Next i
         End With
 
-        resultstring = resultstring & Chr(13) & Chr(10) & "SUMMARY" & Chr(13) & Chr(10)
-        resultstring = resultstring & Chr(9) & "average time   " & Chr(9) & lblAverageTime.Text & Chr(13) & Chr(10)
-        resultstring = resultstring & Chr(9) & "best time          " & Chr(9) & lblBestTime.Text & Chr(13) & Chr(10)
-        resultstring = resultstring & "   " & Chr(13) & Chr(10)
+        resultstring = resultstring & vbCrLf & "SUMMARY" & vbCrLf
+        resultstring = resultstring & vbTab & "average time   " & vbTab & lblAverageTime.Text & vbCrLf
+        resultstring = resultstring & vbTab & "best time          " & vbTab & lblBestTime.Text & vbCrLf
+        resultstring = resultstring & "   " & vbCrLf
 
         ' next, clear the clipboard and put some text on it
         My.Computer.Clipboard.Clear()
@@ -416,7 +416,7 @@ Friend Class FormSimpleVAT
             cmess = "Previous Video: " & RemoveFilenameExtension(lastvideo) & " Time: "
             ' VATTrials is at least 1 here, and the row index counts from 0, so trial n is row
             ' n-1.
-            cmess = cmess & ListViewVAT.Items((VATTrials - 1)).SubItems(1).Text & Chr(13) & Chr(10)
+            cmess = cmess & ListViewVAT.Items((VATTrials - 1)).SubItems(1).Text & vbCrLf
             cmess = cmess & "Start next trial " & Format(VATTrials + 1, "0") & " of " & Format(targetnumber, "0")
         Else
             cmess = "Start when ready"

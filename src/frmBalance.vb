@@ -30,14 +30,14 @@ Friend Class frmBalance
         OutString = OutString & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbCrLf
         OutString = OutString & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbCrLf & vbCrLf
 
-        OutString = OutString & "Duration of test " & Chr(9) & Chr(9) & Str(targettime) & " seconds" & vbCrLf
-        OutString = OutString & "Total Number of Contacts " & Chr(9) & lblContacts.Text & " contacts" & vbCrLf
-        OutString = OutString & "Average Frequency " & Chr(9) & Chr(9) & lblFrequency.Text & " contacts per second" & vbCrLf
+        OutString = OutString & "Duration of test " & vbTab & vbTab & Str(targettime) & " seconds" & vbCrLf
+        OutString = OutString & "Total Number of Contacts " & vbTab & lblContacts.Text & " contacts" & vbCrLf
+        OutString = OutString & "Average Frequency " & vbTab & vbTab & lblFrequency.Text & " contacts per second" & vbCrLf
         ' lblTotalON holds off-balance (switch closed) time and lblTotalOFF holds balanced time,
         ' so the captions cross over here on purpose.
-        OutString = OutString & "OFF Balance time " & Chr(9) & Chr(9) & lblTotalON.Text & " seconds" & vbCrLf
-        OutString = OutString & "Balanced time " & Chr(9) & Chr(9) & lblTotalOFF.Text & " seconds" & vbCrLf
-        OutString = OutString & "Balance Ratio " & Chr(9) & Chr(9) & lblRatio.Text & vbCrLf
+        OutString = OutString & "OFF Balance time " & vbTab & vbTab & lblTotalON.Text & " seconds" & vbCrLf
+        OutString = OutString & "Balanced time " & vbTab & vbTab & lblTotalOFF.Text & " seconds" & vbCrLf
+        OutString = OutString & "Balance Ratio " & vbTab & vbTab & lblRatio.Text & vbCrLf
         OutString = OutString & vbCrLf & vbCrLf
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(OutString)

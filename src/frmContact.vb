@@ -17,11 +17,11 @@ Friend Class frmContact
     Private Sub cmdCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCopy.Click
         Dim sTemp As String
         ' copy out the displayed trial record
-        sTemp = "Contact Time Test" & Chr(13) & Chr(10)
-        sTemp = sTemp & "Date: " & VB.Format(Today, "Long Date") & " Time: " & VB.Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
-        sTemp = sTemp & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & Chr(13) & Chr(10)
+        sTemp = "Contact Time Test" & vbCrLf
+        sTemp = sTemp & "Date: " & VB.Format(Today, "Long Date") & " Time: " & VB.Format(TimeOfDay, "Medium Time") & vbCrLf
+        sTemp = sTemp & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbCrLf
         sTemp = sTemp & "Contact Time = " & lblContactTime.Text & " s"
-        sTemp = sTemp & Chr(13) & Chr(10) & "   " & Chr(13) & Chr(10)
+        sTemp = sTemp & vbCrLf & "   " & vbCrLf
 
         ' copy to the clipboard
         My.Computer.Clipboard.Clear()

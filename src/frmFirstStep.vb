@@ -41,24 +41,24 @@ Partial Friend Class frmFirstStep
     End Sub
     Private Sub cmdCopyResults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCopyResults.Click
         Dim outstring As String 'Output to clipboard
-        outstring = "First Step Quickness Test" & Chr(13) & Chr(10)
-        outstring = outstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
-        outstring = outstring & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & Chr(13) & Chr(10)
-        outstring = outstring & "Trial" & Chr(9) & "StepTime" & Chr(9) & "2nd Time" & Chr(9) & "Dir" & Chr(13) & Chr(10)
+        outstring = "First Step Quickness Test" & vbCrLf
+        outstring = outstring & "Date: " & Format(Today, "Long Date") & " Time: " & Format(TimeOfDay, "Medium Time") & vbCrLf
+        outstring = outstring & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     Mass: " & Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbCrLf
+        outstring = outstring & "Trial" & vbTab & "StepTime" & vbTab & "2nd Time" & vbTab & "Dir" & vbCrLf
         Dim x As Short
         For x = 0 To ListViewFirstStep.Items.Count - 1
-            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(0).Text & Chr(9)
-            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(1).Text & Chr(9)
-            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(2).Text & Chr(9)
-            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(3).Text & Chr(9)
-            outstring = outstring & Chr(13) & Chr(10)
+            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(0).Text & vbTab
+            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(1).Text & vbTab
+            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(2).Text & vbTab
+            outstring = outstring & ListViewFirstStep.Items.Item(x).SubItems(3).Text & vbTab
+            outstring = outstring & vbCrLf
         Next x
         'Write summary information
-        outstring = outstring & Chr(13) & Chr(10) & "SUMMARY" & Chr(13) & Chr(10)
-        outstring = outstring & Chr(9) & "average first step time   " & Chr(9) & lblAverageFirstStep.Text & Chr(13) & Chr(10)
-        outstring = outstring & Chr(9) & "best first step time          " & Chr(9) & lblBestFirstStep.Text & Chr(13) & Chr(10)
-        outstring = outstring & Chr(9) & "average 2nd step time   " & Chr(9) & lblAverage2ndTime.Text & Chr(13) & Chr(10)
-        outstring = outstring & Chr(9) & "best 2nd time                  " & Chr(9) & lblBest2ndTime.Text & Chr(13) & Chr(10)
+        outstring = outstring & vbCrLf & "SUMMARY" & vbCrLf
+        outstring = outstring & vbTab & "average first step time   " & vbTab & lblAverageFirstStep.Text & vbCrLf
+        outstring = outstring & vbTab & "best first step time          " & vbTab & lblBestFirstStep.Text & vbCrLf
+        outstring = outstring & vbTab & "average 2nd step time   " & vbTab & lblAverage2ndTime.Text & vbCrLf
+        outstring = outstring & vbTab & "best 2nd time                  " & vbTab & lblBest2ndTime.Text & vbCrLf
         ' Ratios need at least one trial on each side to avoid dividing by zero; Start clears
         ' them, so a side with no trials gives 0. Example: left average 0.45 and right average
         ' 0.50 give 0.90.
@@ -69,8 +69,8 @@ Partial Friend Class frmFirstStep
             rightavg2 = rightsum2 / rightcount
             leftrightratio1 = leftavg1 / rightavg1
             leftrightratio2 = leftavg2 / rightavg2
-            outstring = outstring & Chr(9) & "1st step left:right ratio   " & Chr(9) & Format(leftrightratio1, "0.00") & Chr(13) & Chr(10)
-            outstring = outstring & Chr(9) & "2nd step left:right ratio   " & Chr(9) & Format(leftrightratio2, "0.00") & Chr(13) & Chr(10)
+            outstring = outstring & vbTab & "1st step left:right ratio   " & vbTab & Format(leftrightratio1, "0.00") & vbCrLf
+            outstring = outstring & vbTab & "2nd step left:right ratio   " & vbTab & Format(leftrightratio2, "0.00") & vbCrLf
         End If
         If forecount >= 1 And backcount >= 1 Then
             foreavg1 = foresum1 / forecount
@@ -79,10 +79,10 @@ Partial Friend Class frmFirstStep
             backavg2 = backsum2 / backcount
             forebackratio1 = foreavg1 / backavg1
             forebackratio2 = foreavg2 / backavg2
-            outstring = outstring & Chr(9) & "1st step fore:back ratio   " & Chr(9) & Format(forebackratio1, "0.00") & Chr(13) & Chr(10)
-            outstring = outstring & Chr(9) & "2nd step fore:back ratio   " & Chr(9) & Format(forebackratio2, "0.00") & Chr(13) & Chr(10)
+            outstring = outstring & vbTab & "1st step fore:back ratio   " & vbTab & Format(forebackratio1, "0.00") & vbCrLf
+            outstring = outstring & vbTab & "2nd step fore:back ratio   " & vbTab & Format(forebackratio2, "0.00") & vbCrLf
         End If
-        outstring = outstring & "   " & Chr(13) & Chr(10)
+        outstring = outstring & "   " & vbCrLf
         ' The clipboard holds the text before PasteAndSave runs.
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(outstring)
@@ -407,7 +407,7 @@ Partial Friend Class frmFirstStep
                 ' Leaving the mat during the hold is a false start. Clearing holding sends the next
                 ' tick back to waiting for step-on.
                 If Not SwitchStatus() And Not frmFSQDisplay.mousestate Then
-                    frmFSQDisplay.Message("False Start" & Chr(13) & Chr(10) & "Step onto mat or into light beam")
+                    frmFSQDisplay.Message("False Start" & vbCrLf & "Step onto mat or into light beam")
                     holding = False
                 Else
                     ' Counters are cleared before the start time is seeded as ON entry 0, so
@@ -435,8 +435,8 @@ Partial Friend Class frmFirstStep
             message = "Step Time: "
             ' Takes row FSQTrials - 1 as the last trial, which holds only while there is one row
             ' per trial.
-            message = message & ListViewFirstStep.Items(FSQTrials - 1).SubItems(1).Text & Chr(13) & Chr(10)
-            message = message & "2nd Time: " & ListViewFirstStep.Items(FSQTrials - 1).SubItems(2).Text & Chr(13) & Chr(10)
+            message = message & ListViewFirstStep.Items(FSQTrials - 1).SubItems(1).Text & vbCrLf
+            message = message & "2nd Time: " & ListViewFirstStep.Items(FSQTrials - 1).SubItems(2).Text & vbCrLf
         End If
         message = message & "Step onto mat or into light beam"
         StepOnMessage = message

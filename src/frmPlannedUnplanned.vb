@@ -30,22 +30,22 @@ Friend Class frmPlannedUnplanned
 		Dim CODdat As String
         Dim RowNum As Short
 		''start text string with header lines
-		CODdat = "Planned or Unplanned COD Test" & Chr(13) & Chr(10)
-		CODdat = CODdat & "Date: " & VB.Format(Today, "Long Date") & " Time: " & VB.Format(TimeOfDay, "Medium Time") & Chr(13) & Chr(10)
-		CODdat = CODdat & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     " & "Mass: " & VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & Chr(13) & Chr(10)
-        CODdat = CODdat & "Trial" & Chr(9) & "Time(s)" & Chr(9) & "Direction" & Chr(9) & "Planned" & Chr(13) & Chr(10)
+		CODdat = "Planned or Unplanned COD Test" & vbCrLf
+		CODdat = CODdat & "Date: " & VB.Format(Today, "Long Date") & " Time: " & VB.Format(TimeOfDay, "Medium Time") & vbCrLf
+		CODdat = CODdat & "Subject: " & Athlete(CurrentAthlete).PlayerID & " " & Athlete(CurrentAthlete).Firstname & " " & Athlete(CurrentAthlete).Surname & "     " & "Mass: " & VB.Format(Athlete(CurrentAthlete).Bodymass, "0.00") & " " & massunit & vbCrLf
+        CODdat = CODdat & "Trial" & vbTab & "Time(s)" & vbTab & "Direction" & vbTab & "Planned" & vbCrLf
 		''append the result lines for each sprint
         For RowNum = 0 To ListViewCOD.Items.Count - 1
-            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(0).Text & Chr(9) 'trialnumber
-            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(1).Text & Chr(9) 'time
-            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(2).Text & Chr(9) 'direction
-            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(3).Text & Chr(9) 'planned?
-            CODdat = CODdat & Chr(13) & Chr(10) 'line feed
+            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(0).Text & vbTab 'trialnumber
+            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(1).Text & vbTab 'time
+            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(2).Text & vbTab 'direction
+            CODdat = CODdat & ListViewCOD.Items.Item(RowNum).SubItems(3).Text & vbTab 'planned?
+            CODdat = CODdat & vbCrLf 'line feed
         Next
 		''append the summary results
-		CODdat = CODdat & Chr(13) & Chr(10) & "SUMMARY" & Chr(13) & Chr(10)
-		CODdat = CODdat & Chr(9) & "average time   " & Chr(9) & lblAverageTime.Text & Chr(13) & Chr(10)
-		CODdat = CODdat & Chr(9) & "best time          " & Chr(9) & lblBestTime.Text & Chr(13) & Chr(10)
+		CODdat = CODdat & vbCrLf & "SUMMARY" & vbCrLf
+		CODdat = CODdat & vbTab & "average time   " & vbTab & lblAverageTime.Text & vbCrLf
+		CODdat = CODdat & vbTab & "best time          " & vbTab & lblBestTime.Text & vbCrLf
 		' Both sides need at least one trial, or the average or the ratio would divide by zero.
 		If leftcount >= 1 And rightcount >= 1 Then
 			' These averages and ratios are also what WriteToExcel writes, so they must be worked
@@ -53,15 +53,15 @@ Friend Class frmPlannedUnplanned
 			leftavg = leftsum / leftcount
 			rightavg = rightsum / rightcount
 			leftrightratio = leftavg / rightavg
-			CODdat = CODdat & Chr(9) & "left:right ratio   " & Chr(9) & VB.Format(leftrightratio, "0.00") & Chr(13) & Chr(10)
+			CODdat = CODdat & vbTab & "left:right ratio   " & vbTab & VB.Format(leftrightratio, "0.00") & vbCrLf
 		End If
 		If forecount >= 1 And backcount >= 1 Then
 			foreavg = foresum / forecount
 			backavg = backsum / backcount
 			forebackratio = foreavg / backavg
-			CODdat = CODdat & Chr(9) & "fore:back ratio   " & Chr(9) & VB.Format(forebackratio, "0.00") & Chr(13) & Chr(10)
+			CODdat = CODdat & vbTab & "fore:back ratio   " & vbTab & VB.Format(forebackratio, "0.00") & vbCrLf
 		End If
-		CODdat = CODdat & "   " & Chr(13) & Chr(10)
+		CODdat = CODdat & "   " & vbCrLf
 		''copy CODdat string to clipboard
 		My.Computer.Clipboard.Clear()
 		' The clipboard is filled before PasteAndSave runs. Tab-separated fields paste into
@@ -405,9 +405,9 @@ Friend Class frmPlannedUnplanned
 			' Index CODTrials + 1 stays inside the arrays even after the last trial, because
 			' RandomPlan sizes them to targetnumber + 1.
 			If (plan(CODTrials + 1) = True) Then
-				frmFSQDisplay.Message(("Previous Time: " & IDtime & Chr(10) & "Next Rep No: " & Str(CODTrials + 1) & Chr(13) & Chr(10) & "PLANNED - WAIT for ARROW to start"))
+				frmFSQDisplay.Message(("Previous Time: " & IDtime & vbLf & "Next Rep No: " & Str(CODTrials + 1) & vbCrLf & "PLANNED - WAIT for ARROW to start"))
 			Else
-				frmFSQDisplay.Message(("Previous Time: " & IDtime & Chr(10) & "Start rep: " & Str(CODTrials + 1) & " when ready"))
+				frmFSQDisplay.Message(("Previous Time: " & IDtime & vbLf & "Start rep: " & Str(CODTrials + 1) & " when ready"))
 			End If
 			InitialiseCounters()
 			' A planned trial holds for 5 seconds before its arrow is shown. DoEvents keeps the
@@ -434,7 +434,7 @@ Friend Class frmPlannedUnplanned
 			StepOnMessage = "Time: "
 			' Row CODTrials - 1 holds the latest trial, because rows are added in trial order
 			' starting at index 0.
-			StepOnMessage = StepOnMessage & ListViewCOD.Items.Item(CODTrials - 1).SubItems(1).Text & Chr(13) & Chr(10)
+			StepOnMessage = StepOnMessage & ListViewCOD.Items.Item(CODTrials - 1).SubItems(1).Text & vbCrLf
 			StepOnMessage = StepOnMessage & "Start next trial " & Format(CODTrials + 1, "0") & " of " & Format(targetnumber, "0")
 		End If
 		StepOnMessage = StepOnMessage & "Prepare for next trial"

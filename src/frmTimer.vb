@@ -126,7 +126,7 @@ invalidport:
         Dim XPV6Plus_Info As String
         XPV6Plus_Info = GetXPV6PlusInfo()
         XPSystemInfo = XPV6Plus_Info
-        MsgBox("XPV6+ USB Interface Unit" & Chr(13) & Chr(10) & XPV6Plus_Info)
+        MsgBox("XPV6+ USB Interface Unit" & vbCrLf & XPV6Plus_Info)
         If XPV6Plus_Info = "Interface unit has not been found" Then
 
             Call MainForm.mnuViewScreenSwitch_Click(Nothing, New System.EventArgs())
