@@ -142,7 +142,7 @@ Module USBModule
         End If
 
         If XPV6PlusInput = True Then
-            If FT_SetFlowControl(lngHandle, 0, 0, 0) <> FT_OK Then
+            If FT_SetFlowControl(lngHandle, FT_FLOW_NONE, 0, 0) <> FT_OK Then
                 temp = "Setting USB port flow control failed."
                 FT_Close(lngHandle)
                 Return temp
@@ -280,23 +280,23 @@ Module USBModule
     End Sub
 
     ''' <summary>
-    ''' Codes 0 to 5 match the FT_ constants above; any other code gets the generic text.
+    ''' Each FT_ status constant above has its own text; any other code gets the generic text.
     ''' </summary>
     Public Function USB_error_messages(ByRef FT_error_code As Integer) As String
 
         Select Case FT_error_code
 
-            Case 0 ' FT_OK
+            Case FT_OK
                 USB_error_messages = "No USB device errors."
-            Case 1 ' FT_INVALID_HANDLE
+            Case FT_INVALID_HANDLE
                 USB_error_messages = "Function call to USB device with invalid handle."
-            Case 2 ' FT_DEVICE_NOT_FOUND
+            Case FT_DEVICE_NOT_FOUND
                 USB_error_messages = "USB device not found."
-            Case 3 ' FT_DEVICE_NOT_OPENED
+            Case FT_DEVICE_NOT_OPENED
                 USB_error_messages = "USB device not opened."
-            Case 4 ' FT_IO_ERROR
+            Case FT_IO_ERROR
                 USB_error_messages = "USB I/O error."
-            Case 5 ' FT_INSFFICIENT_RESOURCES
+            Case FT_INSUFFICIENT_RESOURCES
                 USB_error_messages = "Insufficient system resources."
             Case Else ' unknown USB error
                 USB_error_messages = "Undefined USB error code."
