@@ -17,19 +17,19 @@ Friend Class FormFeedback
     Sub Feedback(ByRef success As Boolean, ByRef value1 As Single, ByRef goal As Single, ByRef percent As Boolean)
         Dim formatstring As String
         Const clwhite As Integer = 16777215
-        Dim sigdigs As Single
+        Dim shownvalue As Single
         formatstring = "0.00"
-        sigdigs = value1
-        If sigdigs < 10 Then
+        shownvalue = value1
+        If shownvalue < 10 Then
             formatstring = "0.000"
         End If
-        If sigdigs < 100 And sigdigs >= 10 Then
+        If shownvalue < 100 And shownvalue >= 10 Then
             formatstring = "0.00"
         End If
-        If sigdigs < 1000 And sigdigs >= 100 Then
+        If shownvalue < 1000 And shownvalue >= 100 Then
             formatstring = "0.0"
         End If
-        If sigdigs >= 1000 Then
+        If shownvalue >= 1000 Then
             formatstring = "0"
         End If
         ' In percent mode the shown value is the deviation from goal, and "0%" multiplies by 100:
@@ -37,7 +37,7 @@ Friend Class FormFeedback
         ' 100.
         If percent = True Then
             If goal = 0 Then
-            Else : sigdigs = (sigdigs - goal) / goal
+            Else : shownvalue = (shownvalue - goal) / goal
             End If
             formatstring = "0%"
         End If
@@ -46,14 +46,14 @@ Friend Class FormFeedback
             ' OLE colors are BGR, so 49152 is green 192, matching the designer's color. The 255
             ' below is red.
             LabelFeedbackValue.BackColor = System.Drawing.ColorTranslator.FromOle(49152) 'set background color to green
-            LabelFeedbackValue.Text = Format(sigdigs, formatstring)
+            LabelFeedbackValue.Text = Format(shownvalue, formatstring)
             'Play Over sound
             My.Computer.Audio.Play(KMSDeclares.oversoundfile, AudioPlayMode.Background)
 
         Else
             LabelFeedbackValue.ForeColor = System.Drawing.ColorTranslator.FromOle(clwhite) 'set forground color to white
             LabelFeedbackValue.BackColor = System.Drawing.ColorTranslator.FromOle(255) 'set background color to red
-            LabelFeedbackValue.Text = Format(sigdigs, formatstring)
+            LabelFeedbackValue.Text = Format(shownvalue, formatstring)
             'Play Under sound
             My.Computer.Audio.Play(KMSDeclares.undersoundfile, AudioPlayMode.Background)
         End If

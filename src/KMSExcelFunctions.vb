@@ -243,17 +243,17 @@ Module KMSExcelFunctions
     ' ***********************************************************************************************************
     '
     Public Sub ReadAthleteInfo(ByVal count As Integer)
-        Dim foundbm As Object
+        Dim cellvalue As Object
         '
         Athlete(count).PlayerID = xlSquadSheet.Cells((count + 1), 1).value
         Athlete(count).Firstname = xlSquadSheet.Cells((count + 1), 2).value
         Athlete(count).Surname = xlSquadSheet.Cells((count + 1), 3).value
-        foundbm = xlSquadSheet.Cells((count + 1), 4).value
+        cellvalue = xlSquadSheet.Cells((count + 1), 4).value
         ' Val reads the leading number of the cell text, so text that does not start with a number
         ' gives 0.
-        Athlete(count).Bodymass = Val(foundbm)
-        foundbm = xlSquadSheet.Cells((count + 1), 5).value
-        Athlete(count).BodyHeight = Val(foundbm)
+        Athlete(count).Bodymass = Val(cellvalue)
+        cellvalue = xlSquadSheet.Cells((count + 1), 5).value
+        Athlete(count).BodyHeight = Val(cellvalue)
     End Sub
     '
     ' ***********************************************************************************************************

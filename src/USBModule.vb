@@ -87,20 +87,20 @@ Module USBModule
 
     Public Function Open_USB_Port() As String
 
-        Dim temp As String
-        temp = "USB Port is open."
+        Dim message As String
+        message = "USB Port is open."
 
         ' A successful status query on the current handle counts as "already open"; the port is
         ' then left with its existing settings and USBPortOpen is not touched.
         If FT_GetStatus(lngHandle, lngAmountInRxQueue, lngAmountInTxQueue, lngEventStatus) = FT_OK Then
             'Exit function if the port is already open
-            Return temp
+            Return message
         End If
 
         'Open USB port
         If FT_Open(0, lngHandle) <> FT_OK Then
-            temp = "USB port failed to open."
-            Return temp
+            message = "USB port failed to open."
+            Return message
         End If
 
         ' setup USB port
@@ -109,11 +109,11 @@ Module USBModule
         ' control and timeouts are left at the driver's current state.
         If XPV7Input Then
             If FT_SetDivisor(lngHandle, intDivisor) <> FT_OK Then
-                temp = "Setting USB port data rate failed."
+                message = "Setting USB port data rate failed."
                 ' Every failed step closes the handle, so the next call fails the status check and
                 ' reopens and reconfigures from scratch.
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
@@ -121,72 +121,72 @@ Module USBModule
         If XPV6PlusInput = True Then
 
             If FT_SetBaudRate(lngHandle, 115200) <> FT_OK Then
-                temp = "Setting USB Baud Rate failed."
+                message = "Setting USB Baud Rate failed."
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
         ' Both unit types use 8 data bits, 1 stop bit and no parity.
         If FT_SetDataCharacteristics(lngHandle, FT_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE) <> FT_OK Then
-            temp = "Setting USB port data characteristics failed."
+            message = "Setting USB port data characteristics failed."
             FT_Close(lngHandle)
-            Return temp
+            Return message
         End If
         If XPV7Input = True Then
             If FT_SetFlowControl(lngHandle, FT_FLOW_RTS_CTS, 0, 0) <> FT_OK Then
-                temp = "Setting USB port flow control failed."
+                message = "Setting USB port flow control failed."
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
         If XPV6PlusInput = True Then
             If FT_SetFlowControl(lngHandle, FT_FLOW_NONE, 0, 0) <> FT_OK Then
-                temp = "Setting USB port flow control failed."
+                message = "Setting USB port flow control failed."
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
         If XPV7Input = True Then
             ' Timeouts are in milliseconds, so a read waits at most one second.
             If FT_SetTimeouts(lngHandle, 1000, 0) <> FT_OK Then
-                temp = "Setting USB port timeout failed."
+                message = "Setting USB port timeout failed."
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
         If XPV6PlusInput = True Then
             If FT_SetTimeouts(lngHandle, 1000, 1000) <> FT_OK Then
-                temp = "Setting USB port timeout failed."
+                message = "Setting USB port timeout failed."
                 FT_Close(lngHandle)
-                Return temp
+                Return message
             End If
         End If
 
         ' The latency timer is in milliseconds; short replies reach the host after at most this
         ' delay.
         If FT_SetLatencyTimer(lngHandle, 16) <> FT_OK Then
-            temp = "Setting USB port latency timer failed."
+            message = "Setting USB port latency timer failed."
             FT_Close(lngHandle)
-            Return temp
+            Return message
         End If
 
         ' Sets a 4096-byte USB IN transfer size; the OUT size argument is 0.
         If FT_SetUSBParameters(lngHandle, 4096, 0) <> FT_OK Then
-            temp = "Setting USB input buffer size failed."
+            message = "Setting USB input buffer size failed."
             FT_Close(lngHandle)
-            Return temp
+            Return message
         End If
 
         ' Both directions are purged so bytes left over from before opening are not taken as a
         ' reply to the next command.
         If FT_Purge(lngHandle, FT_PURGE_RX Or FT_PURGE_TX) <> FT_OK Then
-            temp = "USB buffer purge failed."
+            message = "USB buffer purge failed."
             FT_Close(lngHandle)
-            Return temp
+            Return message
         End If
 
         strReadBuffer = ""
@@ -194,21 +194,21 @@ Module USBModule
 
         ' USBPortOpen is set only here, after every setup step has succeeded.
         USBPortOpen = True
-        Return temp
+        Return message
 
     End Function
 
     Public Function Close_USB_Port() As String
-        Dim temp As String
+        Dim message As String
 
         ' USBPortOpen is cleared only when the driver reports a clean close.
         If FT_Close(lngHandle) = FT_OK Then
-            temp = "USB Port is closed."
+            message = "USB Port is closed."
             USBPortOpen = False
         Else
-            temp = "USB Port failure."
+            message = "USB Port failure."
         End If
-        Return temp
+        Return message
 
     End Function
 
@@ -222,7 +222,7 @@ Module USBModule
 
     Public Function USB_write(ByRef OutputData As String) As String
 
-        Dim s As String
+        Dim message As String
         strWriteBuffer = OutputData
         lngBytesWritten = 0
         ' The count is the length after trimming spaces, taken from the start of the string; for
@@ -232,14 +232,14 @@ Module USBModule
         ' On failure the port is closed, so the next Open_USB_Port reopens it; an empty string
         ' means the write succeeded.
         If ftStatus <> FT_OK Then
-            s = USB_error_messages(ftStatus)
+            message = USB_error_messages(ftStatus)
             FT_Close(lngHandle)
         Else
-            s = ""
+            message = ""
 
         End If
 
-        Return s
+        Return message
 
     End Function
     Public Function USB_read() As String

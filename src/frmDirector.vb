@@ -220,19 +220,19 @@ Friend Class frmDirector
     End Sub
 
     Private Sub UpdateGrid()
-        Dim process As Single
+        Dim trialtime As Single
         Dim stimes As String
         Dim itime As Integer
         Dim results(3) As String
         Dim lvItem As ListViewItem
         Static lastelement As Short
 
-        ' CInt rounds to a whole number, half to even, and process is then reset to that rounded
+        ' CInt rounds to a whole number, half to even, and trialtime is then reset to that rounded
         ' value. For example, 1234.6 becomes 1235, which adds 1.235 to the direction's sum.
-        process = timeON(2) - timeON(1)
-        itime = CInt(process)
+        trialtime = timeON(2) - timeON(1)
+        itime = CInt(trialtime)
         stimes = FormatToSecs(itime)
-        process = itime
+        trialtime = itime
         frmFSQDisplay.Message("Previous Time: " & stimes & vbLf & "Start rep: " & Str(IDTrials + 1) & " when ready")
         ' Str puts a leading space before a non-negative number.
         results(0) = Str(IDTrials)
@@ -241,19 +241,19 @@ Friend Class frmDirector
             Case DirectionDiscrete.dirLeft
                 results(2) = "Left"
                 leftcount = leftcount + 1
-                leftsum = leftsum + process / 1000
+                leftsum = leftsum + trialtime / 1000
             Case DirectionDiscrete.dirRight
                 results(2) = "Right"
                 rightcount = rightcount + 1
-                rightsum = rightsum + process / 1000
+                rightsum = rightsum + trialtime / 1000
             Case DirectionDiscrete.dirFore
                 results(2) = "Forward"
                 forecount = forecount + 1
-                foresum = foresum + process / 1000
+                foresum = foresum + trialtime / 1000
             Case DirectionDiscrete.dirBack
                 results(2) = "Backward"
                 backcount = backcount + 1
-                backsum = backsum + process / 1000
+                backsum = backsum + trialtime / 1000
         End Select
         lvItem = New ListViewItem(results)
         ' lastelement persists between calls. It is cleared when trial 1 arrives so a restarted
